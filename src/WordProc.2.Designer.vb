@@ -1,0 +1,51 @@
+Partial Class WordProc
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents cbofont As System.Windows.Forms.ComboBox
+    Friend WithEvents cbosize As System.Windows.Forms.ComboBox
+    Friend WithEvents cmdleft As System.Windows.Forms.Button
+    Friend WithEvents cmdcenter As System.Windows.Forms.Button
+    Friend WithEvents cmdright As System.Windows.Forms.Button
+    Friend WithEvents Normal As System.Windows.Forms.Button
+    Friend WithEvents Bold As System.Windows.Forms.Button
+    Friend WithEvents Italics As System.Windows.Forms.Button
+    Friend WithEvents Underline As System.Windows.Forms.Button
+    Friend WithEvents Strikeout As System.Windows.Forms.Button
+    Friend WithEvents Cut As System.Windows.Forms.Button
+    Friend WithEvents Undo As System.Windows.Forms.Button
+    Friend WithEvents Store As System.Windows.Forms.Button
+    Friend WithEvents LineNumber As System.Windows.Forms.Button
+    Friend WithEvents FormatBrush As System.Windows.Forms.Button
+    Friend WithEvents rtb As System.Windows.Forms.RichTextBox
+    Friend WithEvents ChangeCase As System.Windows.Forms.MenuStrip
+    Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveAsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuprint As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPrintPreview As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ExitToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents UndoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RedoToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CopyToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnupaste As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents SelectAllToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HelpToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AboutToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Clipboard As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClipHtml As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClipRTF As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ClipText As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Convert As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConvertElim As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConvertWW1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConvertWW2 As System.Windows.Forms.ToolStripMenuItem
+End Class

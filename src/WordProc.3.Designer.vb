@@ -1,0 +1,55 @@
+Partial Class WordProc
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ConvertSpell As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents COnvertB2A As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConvertA2B As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConvertReset As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtfind As System.Windows.Forms.TextBox
+    Friend WithEvents txtreplace As System.Windows.Forms.TextBox
+    Friend WithEvents cmdOptions As System.Windows.Forms.Button
+    Friend WithEvents cmdfind As System.Windows.Forms.Button
+    Friend WithEvents cmdreplace As System.Windows.Forms.Button
+    Friend WithEvents cmdreplaceall As System.Windows.Forms.Button
+    Friend WithEvents cmdplus As System.Windows.Forms.Button
+    Friend WithEvents brushlight As System.Windows.Forms.Button
+    Friend WithEvents brushred As System.Windows.Forms.Button
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents Bulletrtf As System.Windows.Forms.Button
+    Friend WithEvents Bullet As System.Windows.Forms.Button
+    Friend WithEvents test As System.Windows.Forms.Button
+    Friend WithEvents ToolStripSeparator8 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolTip1 As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTip2 As System.Windows.Forms.ToolTip
+    Friend WithEvents ProgressBar1 As System.Windows.Forms.ProgressBar
+    Friend WithEvents PrintDialog1 As System.Windows.Forms.PrintDialog
+    Friend WithEvents PrintDocument1 As System.Drawing.Printing.PrintDocument
+    Friend WithEvents PageSetupDialog1 As System.Windows.Forms.PageSetupDialog
+    Friend WithEvents mnupagesetup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmdpar As System.Windows.Forms.Button
+    Friend WithEvents cmdptab As System.Windows.Forms.Button
+    Friend WithEvents Changecasemenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CaseSmall As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CaseCap As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CaseTitle As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents web As System.Windows.Forms.WebBrowser
+    Friend WithEvents mnuclipcode As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HELPOnClipCodesToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents rtc As System.Windows.Forms.RichTextBox
+    Friend WithEvents WebVisibleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents WebInvisibleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents PrintPreviewDialog1 As System.Windows.Forms.PrintPreviewDialog
+    Friend WithEvents ToolStripSeparator10 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents image1 As System.Windows.Forms.PictureBox
+    Friend WithEvents image2 As System.Windows.Forms.PictureBox
+    Friend WithEvents ImageList1 As System.Windows.Forms.ImageList
+    Friend WithEvents mnulastimage As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Timer2 As System.Windows.Forms.Timer
+    Friend WithEvents mnuhelpgeneral As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuhelpclip As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,53 @@
+Partial Class WordProc
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuhelppictures As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents imghelp1 As System.Windows.Forms.PictureBox
+    Friend WithEvents imghelp2 As System.Windows.Forms.PictureBox
+    Friend WithEvents imghelp3 As System.Windows.Forms.PictureBox
+    Friend WithEvents mnuhelpreturn As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnucolor As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRed As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuGreen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBlue As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBlack As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuWhite As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuYellow As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMagenta As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAqua As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator13 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnudarkred As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnudarkgreen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnudarkblue As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnubrown As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuskyblue As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnugold As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnupink As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnugray As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnudarkgray As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnudarkorange As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents darkslateblue As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents darkorchid As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents darkseagreen As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnudarkvilet As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnudeeppink As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnudarkturquoise As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnudeepskyblue As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripMenuItem4 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuhelptips As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents imghelp4 As System.Windows.Forms.PictureBox
+    Friend WithEvents ToolStripSeparator15 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuspell As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents txtprogress As System.Windows.Forms.TextBox
+    Friend WithEvents MakeNewPasteToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnu2spaces As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HELPSomeAmericanEnglishGrammarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents imghelp5 As PictureBox
+    Friend WithEvents mnuseveral As ToolStripMenuItem
+    Friend WithEvents imghelp6 As PictureBox
+    Friend WithEvents HELPTroubleshootingToolStripMenuItem As ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator16 As ToolStripSeparator
+End Class

@@ -1,0 +1,52 @@
+Partial Class WordProc
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnushowrtf As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents EditRTFCodeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SaveRTFCodeAfterEditToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReturnAfterEditNoSaveToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents Timer3 As System.Windows.Forms.Timer
+    Friend WithEvents cmdminus As System.Windows.Forms.Button
+    Friend WithEvents cmdlarge As System.Windows.Forms.Button
+    Friend WithEvents imghelp7 As System.Windows.Forms.PictureBox
+    Friend WithEvents HELPChangeFontTypeSizeStyleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents HELPF7SpellCheckerToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents imghelp8 As System.Windows.Forms.PictureBox
+    Friend WithEvents ToolStripSeparator17 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents numberofcharacters As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator18 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents txtcolor As System.Windows.Forms.TextBox
+    Friend WithEvents lblcolor As System.Windows.Forms.Label
+    Friend WithEvents mnucutrtf As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnucopyrtf As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuwordwrap As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolTip3 As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTip4 As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTip5 As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTip6 As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTip7 As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTip8 As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTip9 As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTip10 As System.Windows.Forms.ToolTip
+    Friend WithEvents ToolTip11 As System.Windows.Forms.ToolTip
+    Friend WithEvents Insertmenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuImageLoad As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuImageClipboard As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents toolStripSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuimagewidth As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuimageheight As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents LoadFaxFormToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator12 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator19 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents gotomenu As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnugotop As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnugoend As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertDateMonthDayYearToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertDateDayMonthYearToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertDateMonthDayYearToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents InsertDateDayMonthYearToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents FindshowhidToggleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReplaceshoawhidToggleToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ShowColorInsteadToolStripMenuItem1 As System.Windows.Forms.ToolStripMenuItem
+End Class
