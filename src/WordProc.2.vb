@@ -171,7 +171,6 @@ Agetp:
             ' llast keeps the latest dot found, so after the loop it holds the last one.
             llast = lloc
             lloc = lloc + 1
-            If lloc >= lr Then GoTo Afound
             GoTo Agetp
         End If
         If llast > 0 Then

@@ -414,7 +414,7 @@ Partial Public Class WordProc
         While True
             cnter += 1
             If cnter > xx Then Exit While
-            cnter = InStr(cnter, rpfile, "\", CompareMethod.Text)
+            cnter = InStr(cnter, rpfile, System.IO.Path.DirectorySeparatorChar, CompareMethod.Text)
             If cnter = 0 Then Exit While
             xd = cnter
         End While
@@ -646,7 +646,6 @@ Partial Public Class WordProc
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click
         Close()
-        Me.Visible = False
     End Sub
 
     Private Sub Store_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Store.Click
