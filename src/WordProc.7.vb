@@ -62,6 +62,7 @@ Partial Public Class WordProc
                 GoTo zzz
             End If
             spellget()
+            If xpoint2 > lmain Then GoTo zzz
             wordRange.Text = smain2
             objDoc.Activate()
             objDoc.CheckSpelling()
@@ -84,7 +85,8 @@ zzz:
                 If xtemp = 0 Then
                     'EXTRA BUFFER FOR END IS 2 RATHER THAN 1
                     If (xpoint2 + 1) < lmain Then
-                        xtemp = lmain
+                        ' One past the last character, as if a line feed followed it.
+                        xtemp = lmain + 1
                     Else
                         ' Pushing xpoint2 past lmain makes the caller's loop test end the run.
                         xpoint2 = lmain + 2

@@ -1,0 +1,24 @@
+Public Class SpellTests
+    Inherits FormTest
+
+    <Fact>
+    Public Sub GoSlowCorrectsEachLineOnceUpToTheLastCharacterAndKeepsFormat()
+        Form.rtb.Text = "we recieve a lot" & vbLf & "their wierd alot"
+        Form.rtb.Select(0, 2)
+        Form.rtb.SelectionFont = New Font(Form.rtb.Font, FontStyle.Bold)
+        Form.rtb.Select(0, 0)
+        Form.spellall()
+        Assert.Equal("we receive a lot" & vbLf & "their weird a lot", Form.rtb.Text)
+        Form.rtb.Select(0, 2)
+        Assert.True(Form.rtb.SelectionFont.Bold)
+        Form.rtb.Select(11, 1)
+        Assert.False(Form.rtb.SelectionFont.Bold)
+    End Sub
+
+    <Fact>
+    Public Sub JustDoAllGivesTheCorrectedPlainText()
+        Form.rtb.Text = "we recieve a lot" & vbLf & "their wierd alot"
+        Form.spellall2()
+        Assert.Equal("we receive a lot" & vbLf & "their weird a lot", Form.rtb.Text)
+    End Sub
+End Class
