@@ -390,7 +390,7 @@ SkipIt:
         If CByte(Asc(e.KeyChar)) = 13 Then
             ' Checked in this order: asterisk bullet, five spaces, tab, line number, RTF bullet.
             If Bullet.BackColor = Color.LightBlue Then
-                System.Windows.Forms.SendKeys.Send(" * ")
+                System.Windows.Forms.SendKeys.Send(" +8 ")
             ElseIf cmdpar.BackColor = Color.LightBlue Then
                 System.Windows.Forms.SendKeys.Send("     ")
             ElseIf cmdptab.BackColor = Color.LightBlue Then

@@ -528,7 +528,8 @@ Partial Public Class WordProc
             ' to one character to read a single format. The original length is restored
             ' afterwards.
             ns = rtb.SelectionLength
-            rtb.SelectionLength = 1
+            ' Where no character follows (end of the text), the format is read at the caret.
+            If rtb.SelectionStart < rtb.TextLength Then rtb.SelectionLength = 1
             ' nstyle is a bit set: 1 bold, 2 italic, 4 underline, 8 strikeout. Bold plus underline
             ' gives 5. giveformat reads it with the same values.
             If rtb.SelectionFont.Bold Then

@@ -587,7 +587,7 @@ dbyenow:
         End If
         ' With no selection the style is set at the caret for following text, taken from the
         ' buttons and the current font and size.
-        rtb.SelectionLength = 1
+        If rtb.SelectionStart < rtb.TextLength Then rtb.SelectionLength = 1
         Dim loc As Long
         loc = rtb.SelectionStart
         nstyle = findstyle()
