@@ -465,30 +465,33 @@ Partial Public Class WordProc
     Private Sub DblSpaceWwToSingleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DblSpaceWwToSingleToolStripMenuItem.Click
 
         ' Double breaks are masked as "$$" before extwordwrap so they survive; afterwards each one
-        ' is restored as a single ^p.
-        findreplace("^p^p", "$$")
+        ' is restored as a single ^p. smain is refreshed before each findreplace, as in extwordwrap.
+        smain = rtb.Text
+        findreplace(findcontrolchar("^p^p"), "$$")
 
 
         extwordwrap()
-        findreplace("$$", "^p")
+        smain = rtb.Text
+        findreplace("$$", findcontrolchar("^p"))
 
     End Sub
 
     Private Sub PWwToSingleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles PWwToSingleToolStripMenuItem.Click
 
         ' Breaks after ., ! and ? are masked before joining so sentence ends keep a line break.
-        findreplace(".^p", "$$")
+        smain = rtb.Text
+        findreplace(findcontrolchar(".^p"), ".$$")
 
+        smain = rtb.Text
+        findreplace(findcontrolchar("!^p"), "!$$")
 
-        findreplace("!^p", "$$")
-
-
-        findreplace("?^p", "$$")
+        smain = rtb.Text
+        findreplace(findcontrolchar("?^p"), "?$$")
 
         extwordwrap()
 
-
-        findreplace("$$", "^p")
+        smain = rtb.Text
+        findreplace("$$", findcontrolchar("^p"))
 
     End Sub
 
