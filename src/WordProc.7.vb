@@ -221,7 +221,8 @@ replaceall:
         Dim iflag As Integer
         Dim st1 As String
         Dim st2 As String
-        smain = rtb.Rtf
+        ' Line ends are brought to CR LF, which the 6-character cuts and skips below expect.
+        smain = Replace(Replace(rtb.Rtf, vbCrLf, vbLf), vbLf, vbCrLf)
         xpoint = 1
         ltemp = Len(smain)
         ' A string shorter than 5 characters cannot hold "\par" plus another character, so it is

@@ -1,0 +1,34 @@
+Public Class ConvertTests
+    Inherits FormTest
+
+    Private Sub LoadParagraphs()
+        Form.rtb.Text = "Para one" & vbLf & vbLf & vbLf & "Para two" & vbLf & "Para three" & vbLf & vbLf & "Para four"
+        Form.rtb.Select(0, 4)
+        Form.rtb.SelectionFont = New Font(Form.rtb.Font, FontStyle.Bold)
+        Form.rtb.Select(Form.rtb.Text.IndexOf("three"), 5)
+        Form.rtb.SelectionColor = Color.Red
+    End Sub
+
+    Private Sub AssertFormatKept()
+        Form.rtb.Select(0, 4)
+        Assert.True(Form.rtb.SelectionFont.Bold)
+        Form.rtb.Select(Form.rtb.Text.IndexOf("three"), 5)
+        Assert.Equal(Color.Red.ToArgb(), Form.rtb.SelectionColor.ToArgb())
+    End Sub
+
+    <Fact>
+    Public Sub SingleLineAfterParagraphsLeavesOneBreakAndEveryLetter()
+        LoadParagraphs()
+        Form.RTFconvertpar(1)
+        Assert.Equal("Para one" & vbLf & "Para two" & vbLf & "Para three" & vbLf & "Para four", Form.rtb.Text.TrimEnd(ChrW(10)))
+        AssertFormatKept()
+    End Sub
+
+    <Fact>
+    Public Sub DoubleLineAfterParagraphsLeavesOneEmptyLine()
+        LoadParagraphs()
+        Form.RTFconvertpar(2)
+        Assert.Equal("Para one" & vbLf & vbLf & "Para two" & vbLf & vbLf & "Para three" & vbLf & vbLf & "Para four", Form.rtb.Text.TrimEnd(ChrW(10)))
+        AssertFormatKept()
+    End Sub
+End Class
