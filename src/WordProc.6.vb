@@ -526,8 +526,8 @@ dbyenow:
         For nlen = oldlen To sen - 1
             If errm <> "" Then Exit For
             rtb.SelectionStart = nlen
-            statsize = rtb.Font.Size
-            If statsize <> ssize Then
+            statsize = rtb.SelectionFont.Size
+            If statsize <> ssize Or m <> 0 Then
                 If m = 0 Then
                     changefont(2, 0)
                 Else
