@@ -527,7 +527,7 @@ Partial Public Class WordProc
             ' SelectionFont is Nothing when a selection mixes fonts, so the selection is narrowed
             ' to one character to read a single format. The original length is restored
             ' afterwards.
-            ns = rtb.SelectionLength
+            ns = Len(rtb.SelectedText)
             ' Where no character follows (end of the text), the format is read at the caret.
             If rtb.SelectionStart < rtb.TextLength Then rtb.SelectionLength = 1
             ' nstyle is a bit set: 1 bold, 2 italic, 4 underline, 8 strikeout. Bold plus underline

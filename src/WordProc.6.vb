@@ -23,7 +23,7 @@ Partial Public Class WordProc
         ' For a selection, textlen is the 1-based end position in rtb, so the loop stops at the
         ' selection's last character.
         If rtb.SelectionLength > 0 Then
-            textlen = rtb.SelectionLength + rtb.SelectionStart
+            textlen = Len(rtb.SelectedText) + rtb.SelectionStart
             xpoint0 = rtb.SelectionStart
             xpoint = xpoint0 + 1
             xpoint2 = 1
@@ -448,7 +448,7 @@ dbyenow:
         progresstxton()
         If rtb.SelectionLength > 0 Then
             oldlen = rtb.SelectionStart
-            oldlen2 = rtb.SelectionLength
+            oldlen2 = Len(rtb.SelectedText)
             rtb.SelectionLength = 1
             xpoint0 = oldlen
             slen = oldlen + oldlen2
@@ -511,7 +511,7 @@ dbyenow:
         progresstxton()
         If rtb.SelectionLength > 0 Then
             oldlen = rtb.SelectionStart
-            oldlen2 = rtb.SelectionLength
+            oldlen2 = Len(rtb.SelectedText)
             rtb.SelectionLength = 1
             xpoint0 = oldlen
             sen = oldlen + oldlen2
@@ -629,7 +629,7 @@ dbyenow:
         progresstxton()
         If rtb.SelectionLength > 0 Then
             oldlen = rtb.SelectionStart
-            oldlen2 = rtb.SelectionLength
+            oldlen2 = Len(rtb.SelectedText)
             rtb.SelectionLength = 1
             xpoint0 = oldlen
             slen = oldlen + oldlen2

@@ -281,7 +281,7 @@ skiphere:
         scar = Chr(10)
         If (rtb.SelectionLength > 0) Then
             xpoint0 = rtb.SelectionStart
-            lens = rtb.SelectionLength
+            lens = Len(rtb.SelectedText)
             smain = rtb.SelectedText
         Else
             xpoint0 = 1
@@ -671,7 +671,7 @@ byefor:
     Sub cutrtfsytle()
         Dim sstart, slen As Long
         sstart = rtb.SelectionStart
-        slen = rtb.SelectionLength
+        slen = Len(rtb.SelectedText)
         ' With no selection nothing is copied or cut.
         If (slen = 0) Then Exit Sub
         rtfclip()

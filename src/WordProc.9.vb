@@ -84,7 +84,7 @@ Partial Public Class WordProc
     ''' break again. A "$#" already in the selection also comes back as a paragraph break.
     ''' </summary>
     Public Sub wordwrapextreme()
-        xpoint2 = rtb.SelectionLength
+        xpoint2 = Len(rtb.SelectedText)
 
         xpoint = rtb.SelectionStart
         xpoint0 = xpoint

@@ -1,6 +1,8 @@
+Imports System.Reflection
+
 ''' <summary>
 ''' Shows a new WordProc for each test, as the program starts it, and disposes of it after.
-''' A message box that opens meanwhile is closed at once and its title kept in Dialogs, so that
+''' A message box that opens meanwhile is closed at once and its title and text kept in Dialogs, so that
 ''' a test that reaches one goes on instead of waiting for a click.
 ''' </summary>
 Public MustInherit Class FormTest
@@ -18,7 +20,8 @@ Public MustInherit Class FormTest
     Private Sub closer_Tick(sender As Object, e As EventArgs) Handles closer.Tick
         For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
             If open IsNot Form Then
-                Dialogs.Add(open.Text)
+                Dim text = open.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                Dialogs.Add(open.Text & ": " & text?.GetValue(open))
                 open.Close()
             End If
         Next
