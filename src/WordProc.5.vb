@@ -71,7 +71,7 @@ Partial Public Class WordProc
         Dim pre As System.Drawing.Color = rtc.SelectionColor
         Dim Bold As Boolean = rtc.SelectionFont.Bold
         Dim isitalic As Boolean = rtc.SelectionFont.Italic
-        Dim isunderline As Boolean
+        Dim isunderline As Boolean = rtc.SelectionFont.Underline
         Dim bullet As Boolean = rtc.SelectionBullet
         Dim style As String = rtc.SelectionFont.FontFamily.Name
         Dim size As Short = rtc.SelectionFont.Size

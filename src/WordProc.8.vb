@@ -540,10 +540,10 @@ endfindnext:
             rtb.SelectedText = s2
             xpoint = xpoint - lens1 + lens2
             If (wfound >= lenrtext) Then Exit Do
-            ' The search resumes one past the start of the last hit in smain, and xpoint gets the
-            ' same one-step advance so both stay in step.
-            i = wfound + 1
-            xpoint = xpoint + 1
+            ' The search resumes after the end of the last hit in smain, and xpoint gets the same
+            ' advance so both stay in step.
+            i = wfound + lens1
+            xpoint = xpoint + lens1
         Loop
         rtb.SelectionStart = 0
         rtb.SelectionLength = 0

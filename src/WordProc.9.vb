@@ -66,10 +66,10 @@ Partial Public Class WordProc
             xpoint2 = xpoint2 - slen1 + slen2
 
             If pointer >= stop1 Then Exit Do
-            ' The search resumes one character after the match start in smain; the extra 1 on
-            ' xpoint keeps it aligned with i.
-            i = pointer + 1
-            xpoint = xpoint + 1
+            ' The search resumes after the end of the match in smain; the same step on xpoint
+            ' keeps it aligned with i.
+            i = pointer + slen1
+            xpoint = xpoint + slen1
         Loop
 
         rtb.SelectionStart = 0

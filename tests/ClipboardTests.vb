@@ -1,0 +1,13 @@
+Public Class ClipboardTests
+    Inherits FormTest
+
+    <Fact>
+    Public Sub HtmlOpensTheFirstCharactersTagsBeforeIt()
+        Form.rtb.Text = "Hi there"
+        Form.rtb.Select(0, 2)
+        Form.rtb.SelectionFont = New Font(Form.rtb.Font, FontStyle.Bold Or FontStyle.Underline)
+        Form.rtb.Select(0, 0)
+        Dim html As String = Form.htmlclipboard()
+        Assert.Contains("""><b><u>Hi</b></u> there", html)
+    End Sub
+End Class
