@@ -205,10 +205,13 @@ Partial Public Class WordProc
     Private Sub PrintDocument1_PrintPage(ByVal sender As System.Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs) Handles PrintDocument1.PrintPage
         Dim sf As New StringFormat
         printfnt()
-        Dim RectF As New RectangleF(e.MarginBounds.Left, e.MarginBounds.Top, e.MarginBounds.Width, e.MarginBounds.Height)
+        ' The page is measured and drawn in points (margins are in hundredths of an inch): in the
+        ' default Display unit Mono measures text as if a point were one unit, so pages lost lines.
+        e.Graphics.PageUnit = GraphicsUnit.Point
+        Dim RectF As New RectangleF(e.MarginBounds.Left * 0.72F, e.MarginBounds.Top * 0.72F, e.MarginBounds.Width * 0.72F, e.MarginBounds.Height * 0.72F)
         ' One line height is taken off the measuring height so the last line fitted is not clipped
         ' when drawn.
-        Dim SizeF As New SizeF(e.MarginBounds.Width, e.MarginBounds.Height - PrintFont.GetHeight(e.Graphics))
+        Dim SizeF As New SizeF(RectF.Width, RectF.Height - PrintFont.GetHeight(e.Graphics))
         Dim NumberOfCharsFit, NumberOfLinesFilled As Integer
         Dim s As String
 
