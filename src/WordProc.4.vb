@@ -796,8 +796,8 @@ Partial Public Class WordProc
         ' The clipboard was cleared first, so a failed copy leaves it empty rather than holding
         ' older content.
         web.Focus()
-        SendKeys.SendWait("^{a}")
-        SendKeys.SendWait("^{c}")
+        SendKeys.SendWait("^a")
+        SendKeys.SendWait("^c")
     End Sub
 
     Private Sub mnuclipcode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuclipcode.Click
