@@ -8,6 +8,17 @@ Public Class EditTests
     End Sub
 
     <Fact>
+    Public Sub UndoAndRedoTheLastTyping()
+        Form.rtb.Text = "abc"
+        Form.rtb.Select(3, 0)
+        Form.rtb.SelectedText = "def"
+        Form.UndoToolStripMenuItem.PerformClick()
+        Assert.Equal("abc", Form.rtb.Text)
+        Form.RedoToolStripMenuItem.PerformClick()
+        Assert.Equal("abcdef", Form.rtb.Text)
+    End Sub
+
+    <Fact>
     Public Sub EditedRtfCodeIsSavedBackAsFormattedText()
         BoldFirstWord("Hello world")
         Form.EditRTFCodeToolStripMenuItem.PerformClick()
