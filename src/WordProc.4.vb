@@ -402,8 +402,8 @@ Partial Public Class WordProc
     End Sub
 
     ''' <summary>
-    ''' fpath keeps the trailing backslash. Example: "C:\docs\a.rtf" gives fpath "C:\docs\" and
-    ''' fname "a.rtf". With no backslash, both are left as they were.
+    ''' fpath keeps the trailing path separator ("\" on Windows, "/" here). Example: "C:\docs\a.rtf"
+    ''' gives fpath "C:\docs\" and fname "a.rtf". With no separator, both are left as they were.
     ''' </summary>
     Sub getnamepath()
         ' sets global variables.  Gets the path of file.
