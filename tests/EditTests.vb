@@ -7,6 +7,11 @@ Public Class EditTests
         Form.rtb.SelectionFont = New Font(Form.rtb.Font, FontStyle.Bold)
     End Sub
 
+    Private Sub AssertFirstWordBold()
+        Form.rtb.Select(0, 5)
+        Assert.True(Form.rtb.SelectionFont.Bold)
+    End Sub
+
     <Fact>
     Public Sub UndoAndRedoTheLastTyping()
         Form.rtb.Text = "abc"
@@ -26,8 +31,7 @@ Public Class EditTests
         Form.rtb.Text = Form.rtb.Text.Replace("world", "earth")
         Form.SaveRTFCodeAfterEditToolStripMenuItem.PerformClick()
         Assert.StartsWith("Hello earth", Form.rtb.Text)
-        Form.rtb.Select(0, 5)
-        Assert.True(Form.rtb.SelectionFont.Bold)
+        AssertFirstWordBold()
 
         Form.EditRTFCodeToolStripMenuItem.PerformClick()
         Form.rtb.Text = "spoilt"
@@ -41,8 +45,7 @@ Public Class EditTests
         Form.mnushowrtf.PerformClick()
         Assert.Contains(Dialogs, Function(d) d.StartsWith("Return Time"))
         Assert.StartsWith("Hello world", Form.rtb.Text)
-        Form.rtb.Select(0, 5)
-        Assert.True(Form.rtb.SelectionFont.Bold)
+        AssertFirstWordBold()
     End Sub
 
     <Fact>
@@ -56,8 +59,7 @@ Public Class EditTests
         Form.ActiveControl = Form.rtb
         Form.mnupaste.PerformClick()
         Assert.Equal("worldHello ", Form.rtb.Text)
-        Form.rtb.Select(0, 5)
-        Assert.True(Form.rtb.SelectionFont.Bold)
+        AssertFirstWordBold()
     End Sub
 
     <Fact>
@@ -69,8 +71,7 @@ Public Class EditTests
         Form.ActiveControl = Form.rtb
         Form.mnupaste.PerformClick()
         Assert.StartsWith("Hello world", Form.rtb.Text)
-        Form.rtb.Select(0, 5)
-        Assert.True(Form.rtb.SelectionFont.Bold)
+        AssertFirstWordBold()
     End Sub
 
     <Fact>
