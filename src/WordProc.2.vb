@@ -190,6 +190,7 @@ Afound:
             Dim b As New OpenFileDialog
             Dim c As String
             Dim h As Long
+            Dim oldfile As String = rpfile
             b.Filter = "rtf Files|*.rtf|txt files|*.txt|all files|*.*"
             b.Title = "Select an rtf or text File"
             If b.ShowDialog() = DialogResult.OK Then
@@ -233,9 +234,13 @@ Afound:
                         MsgBox("This seems to be an image you are loading.  We will switch to the image load routine.  Please try again.", MsgBoxStyle.Information, _
                             "Load Software Routing")
                         imageload()
+                        rpfile = oldfile
+                        Exit Try
                     ElseIf fext = ".doc" Or fext = ".docx" Or fext = ".cpt" Or fext = ".pdf" Or fext = ".wrk" Or fext = ".mp3" Then
                         MsgBox("Sorry, we cannot load this type of file.  If it is an image, try 'Insert' for loading image from a file", MsgBoxStyle.Information, _
                             "Load Software Routing")
+                        rpfile = oldfile
+                        Exit Try
 
                     Else ' with text we are not discriminating yet  
                         makenew()
@@ -248,9 +253,12 @@ Afound:
                 stack1 = ""  ' should be here and rtblen.text should begin with ""
                 stack2 = ""
                 stack3 = ""
+            Else
+                Exit Try
             End If
 SkipIt:
-            ' These lines also run when the dialog is cancelled.
+            ' A cancelled dialog, an image or a refused file leaves before these lines, so the
+            ' title, rpfile and the saved state stay those of the document in the box.
             savelength() 'rtbsavelength=rtb.textlength
             ' Select all so the 15-pixel side indents reach every paragraph of the loaded text,
             ' then collapse the selection.

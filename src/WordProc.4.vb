@@ -455,15 +455,13 @@ Partial Public Class WordProc
                 ' Any path containing ".rtf", in any case, is saved as RTF. Everything else is
                 ' saved as plain text, which drops all formatting.
                 If InStr(1, rpfile, ".rtf", CompareMethod.Text) > 0 Then
-                    rtb.SaveFile(saveFileDialog1.FileName)
+                    rtb.SaveFile(saveFileDialog1.FileName, RichTextBoxStreamType.RichText)
                 Else
                     rtb.SaveFile(saveFileDialog1.FileName, RichTextBoxStreamType.PlainText)
                 End If
+                ' Only a save that happened counts the text as saved; Cancel changes nothing.
+                savelength()
             End If
-            ' This runs even when the dialog is cancelled, so the title and savelength reflect the
-            ' previous file.
-            Me.Text = "cysarex RTF Composer  Loaded file = " + rpfile
-            savelength()
         Catch ex As Exception
             MsgBox("Exception 'saveme()': " + ex.Message)
         End Try

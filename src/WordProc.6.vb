@@ -256,7 +256,9 @@ ldbye:
     End Sub
 
     Private Sub cmdlarge_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdlarge.Click
+        startme = 0
         cbosize.Text = "17"
+        startme = 1
         sizeonly2(cbosize.Text)
     End Sub
 
@@ -281,7 +283,9 @@ ldbye:
         sizeonlycode(-1)
     End Sub
     Private Sub ConvertReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ConvertReset.Click
+        startme = 0
         cbosize.Text = "17"
+        startme = 1
         sizeonly2(cbosize.Text)
     End Sub
     Sub makereadable2()

@@ -156,9 +156,13 @@ Partial Public Class WordProc
         txtcolor.Text = ""
         findhide()
         rtb.selectall()
+        ' startme=0 keeps the font and size boxes from asking their questions while they are set.
+        Dim oldstart As Integer = startme
+        startme = 0
         cbofont.Text = "Times New Roman"
         rtb.selectall()
         cbosize.Text = "17"
+        startme = oldstart
         rtb.SelectionFont = New Font("Times New Roman", 17, FontStyle.Regular)
         rtb.SelectionLength = 0
         rtb.SelectionAlignment = HorizontalAlignment.Left
@@ -439,8 +443,10 @@ Partial Public Class WordProc
 
             response = MsgBox("Would you like to Save the Current File First?", MsgBoxStyle.YesNoCancel, "File Save Question")
             ' Yes saves and then closes, No closes without saving, Cancel keeps the form open.
+            ' A save that did not happen (its dialog cancelled) keeps the form open too.
             If response = MsgBoxResult.Yes Then
                 saveme()
+                If change() > 0 Then e.Cancel = True
 
             ElseIf response = MsgBoxResult.Cancel Then
                 e.Cancel = True

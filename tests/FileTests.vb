@@ -3,33 +3,33 @@ Imports System.IO
 Public Class FileTests
     Inherits FormTest
 
-    ' What OpenToolStripMenuItem_Click does once the dialog has given rpfile.
-    Private Sub OpenAsTheHandlerDoes(path As String)
-        Form.rpfile = path
-        Form.getnamepath()
-        Form.getext(Form.fname)
-        Form.fext = Form.smallletters(Form.fext)
-        Form.makenew()
-        If Form.fext = ".rtf" Then
-            Form.rtb.LoadFile(path)
-        Else
-            Form.rtb.LoadFile(path, RichTextBoxStreamType.PlainText)
-        End If
+    Private ReadOnly folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+
+    Private Sub Open(file As String)
+        Answers.Enqueue(file)
+        Form.OpenToolStripMenuItem.PerformClick()
+    End Sub
+
+    ' Types into the box once the start (Timer1) has counted the empty document as saved.
+    Private Sub TypeAfterStart(text As String)
+        While Form.Timer1.Enabled
+            Application.DoEvents()
+        End While
+        Form.rtb.Text = text
     End Sub
 
     <Fact>
     Public Sub RtfOpensFormattedAndSaveWritesBackToTheSameFile()
-        Dim folder = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
         Dim file = Path.Combine(folder, "notes.rtf")
         IO.File.WriteAllText(file, "{\rtf1\ansi{\fonttbl{\f0 Arial;}}{\colortbl;\red255\green0\blue0;}\f0\fs24 plain \b bold\b0  \cf1 red\cf0\par}")
-        OpenAsTheHandlerDoes(file)
+        Open(file)
         Assert.StartsWith("plain bold red", Form.rtb.Text)
         Form.rtb.Select(6, 4)
         Assert.True(Form.rtb.SelectionFont.Bold)
 
         Form.rtb.Select(0, 5)
         Form.rtb.SelectedText = "first"
-        Form.savenow()
+        Form.SaveToolStripMenuItem.PerformClick()
 
         Dim reopened As New RichTextBox
         reopened.LoadFile(file)
@@ -38,6 +38,59 @@ Public Class FileTests
         Assert.True(reopened.SelectionFont.Bold)
         reopened.Select(11, 3)
         Assert.Equal(Color.Red.ToArgb(), reopened.SelectionColor.ToArgb())
+    End Sub
+
+    <Fact>
+    Public Sub ARefusedFileOrAnImageLeavesTheTitleAndSaveWritesWhereItWroteBefore()
+        Dim notes = Path.Combine(folder, "notes.rtf"), paper = Path.Combine(folder, "paper.pdf"), picture = Path.Combine(folder, "picture.png")
+        File.WriteAllText(notes, "{\rtf1\ansi notes\par}")
+        File.WriteAllText(paper, "%PDF")
+        File.WriteAllText(picture, "png")
+        Open(notes)
+        Dim title = Form.Text
+        Form.rtb.Text = "edited"
+        Open(paper)
+        Assert.StartsWith("Load Software Routing: Sorry", Dialogs.Last())
+        Open(picture)
+        Assert.Equal(title, Form.Text)
+        Assert.True(Form.change() > 0)
+        Form.SaveToolStripMenuItem.PerformClick()
+        Assert.Equal("%PDF", File.ReadAllText(paper))
+        Assert.Contains("edited", File.ReadAllText(notes))
+    End Sub
+
+    <Fact>
+    Public Sub CancelledOpenOrSaveAsKeepsTheTitleAndTheEditsUnsaved()
+        TypeAfterStart("typed")
+        Dim title = Form.Text
+        Form.OpenToolStripMenuItem.PerformClick()
+        Form.SaveAsToolStripMenuItem.PerformClick()
+        Assert.Equal(title, Form.Text)
+        Form.ExitToolStripMenuItem.PerformClick()
+        Assert.StartsWith("File Save Question: Would you like to Save", Dialogs.Last())
+    End Sub
+
+    <Fact>
+    Public Sub ClosingWithYesToSaveClosesOnlyOnceTheFileIsSaved()
+        TypeAfterStart("typed")
+        Answers.Enqueue("Yes")
+        Form.ExitToolStripMenuItem.PerformClick()
+        Assert.True(Form.Visible)
+        Dim file = Path.Combine(folder, "kept.txt")
+        Answers.Enqueue("Yes")
+        Answers.Enqueue(file)
+        Form.ExitToolStripMenuItem.PerformClick()
+        Assert.False(Form.Visible)
+        Assert.Equal("typed", IO.File.ReadAllText(file))
+    End Sub
+
+    <Fact>
+    Public Sub SaveAsAnUpperCaseRtfNameWritesRtf()
+        Dim file = Path.Combine(folder, "NOTES.RTF")
+        Form.rtb.Text = "formatted"
+        Answers.Enqueue(file)
+        Form.SaveAsToolStripMenuItem.PerformClick()
+        Assert.StartsWith("{\rtf", IO.File.ReadAllText(file))
     End Sub
 
     <Fact>

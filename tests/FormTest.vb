@@ -3,13 +3,15 @@ Imports System.Reflection
 ''' <summary>
 ''' Shows a new WordProc for each test, as the program starts it, and disposes of it after.
 ''' A message box that opens meanwhile is closed at once and its title and text kept in Dialogs, so that
-''' a test that reaches one goes on instead of waiting for a click.
+''' a test that reaches one goes on instead of waiting for a click. While Answers holds one, a dialog
+''' is answered instead: a message box by the button of that text, a file dialog with that file's path.
 ''' </summary>
 Public MustInherit Class FormTest
     Implements IDisposable
 
     Protected ReadOnly Form As New quavovia.WordProc
     Protected ReadOnly Dialogs As New List(Of String)
+    Protected ReadOnly Answers As New Queue(Of String)
     Private WithEvents closer As New Timer With {.Interval = 100, .Enabled = True}
 
     Protected Sub New()
@@ -22,9 +24,28 @@ Public MustInherit Class FormTest
             If open IsNot Form Then
                 Dim text = open.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 Dialogs.Add(open.Text & ": " & text?.GetValue(open))
-                open.Close()
+                If Answers.Count > 0 Then
+                    Answer(open, Answers.Dequeue())
+                Else
+                    open.Close()
+                End If
             End If
         Next
+    End Sub
+
+    Private Shared Sub Answer(dialog As Form, reply As String)
+        Dim controls As New List(Of Control) From {dialog}
+        For index = 0 To Integer.MaxValue
+            If index = controls.Count Then Exit For
+            controls.AddRange(controls(index).Controls.Cast(Of Control))
+        Next
+        Dim fileName = controls.OfType(Of ComboBox).FirstOrDefault(Function(box) box.DropDownStyle = ComboBoxStyle.DropDown)
+        If fileName IsNot Nothing Then
+            fileName.Text = reply
+            CType(dialog.AcceptButton, Button).PerformClick()
+        Else
+            controls.OfType(Of Button).First(Function(button) button.Text.Replace("&", "") = reply).PerformClick()
+        End If
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose

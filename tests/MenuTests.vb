@@ -13,6 +13,27 @@ Public Class MenuTests
         Assert.Equal("", Form.stack1)
     End Sub
 
+    ' The size box then shows 12, as after a click in 12 point text.
+    Private Sub TwelvePointText()
+        Form.rtb.Text = "small text"
+        Form.rtb.SelectAll()
+        Form.rtb.SelectionFont = New Font(Form.rtb.Font.FontFamily, 12)
+        Form.rtb.Select(0, 0)
+        Form.showstatus()
+    End Sub
+
+    <Fact>
+    Public Sub NewLargeAndReadableAskNoSizeQuestion()
+        TwelvePointText()
+        Form.cmdlarge.PerformClick()
+        TwelvePointText()
+        Form.ConvertReset.PerformClick()
+        TwelvePointText()
+        Answers.Enqueue("Yes")
+        Form.NewToolStripMenuItem.PerformClick()
+        Assert.StartsWith("Warning:  Document Delete", Assert.Single(Dialogs))
+    End Sub
+
     <Fact>
     Public Sub ClosingAChangedDocumentAsksAndCancelKeepsTheWindow()
         Form.rtb.Text = "changed"
