@@ -190,6 +190,9 @@ Partial Public Class WordProc
         Try
             PrintDocument1.DefaultPageSettings = PrintPageSettings
             StringToPrint = rtb.Text
+            ' A plain controller before each of the two dialogs: Mono's print dialog wraps the one it
+            ' finds, and its preview keeps a wrapped one, so Print and Preview spoilt each other.
+            PrintDocument1.PrintController = New Printing.StandardPrintController
             PrintDialog1.Document = PrintDocument1
             Dim dlgResult As DialogResult = PrintDialog1.ShowDialog
             printfnt()
@@ -211,8 +214,14 @@ Partial Public Class WordProc
         printfnt()
         ' The page is measured and drawn in points (margins are in hundredths of an inch): in the
         ' default Display unit Mono measures text as if a point were one unit, so pages lost lines.
-        e.Graphics.PageUnit = GraphicsUnit.Point
-        Dim RectF As New RectangleF(e.MarginBounds.Left * 0.72F, e.MarginBounds.Top * 0.72F, e.MarginBounds.Width * 0.72F, e.MarginBounds.Height * 0.72F)
+        ' A preview page (a bitmap) keeps the default unit: in points Mono draws its text up and to
+        ' the left of the rectangle and cuts it.
+        Dim scale As Single = 1
+        If Not PrintDocument1.PrintController.IsPreview Then
+            e.Graphics.PageUnit = GraphicsUnit.Point
+            scale = 0.72F
+        End If
+        Dim RectF As New RectangleF(e.MarginBounds.Left * scale, e.MarginBounds.Top * scale, e.MarginBounds.Width * scale, e.MarginBounds.Height * scale)
         ' One line height is taken off the measuring height so the last line fitted is not clipped
         ' when drawn.
         Dim SizeF As New SizeF(RectF.Width, RectF.Height - PrintFont.GetHeight(e.Graphics))
@@ -253,6 +262,7 @@ Partial Public Class WordProc
             printfnt()
             PrintDocument1.DefaultPageSettings = PrintPageSettings
             StringToPrint = rtb.Text
+            PrintDocument1.PrintController = New Printing.StandardPrintController
             PrintPreviewDialog1.Document = PrintDocument1
             PrintPreviewDialog1.ShowDialog()
         Catch ex As Exception
