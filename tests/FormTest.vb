@@ -5,6 +5,7 @@ Imports System.Reflection
 ''' A message box that opens meanwhile is closed at once and its title and text kept in Dialogs, so that
 ''' a test that reaches one goes on instead of waiting for a click. While Answers holds one, a dialog
 ''' is answered instead: a message box by the button of that text, a file dialog with that file's path.
+''' A hidden form, such as Mono's print status window after printing, is left alone.
 ''' </summary>
 Public MustInherit Class FormTest
     Implements IDisposable
@@ -21,7 +22,7 @@ Public MustInherit Class FormTest
 
     Private Sub closer_Tick(sender As Object, e As EventArgs) Handles closer.Tick
         For Each open As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If open IsNot Form Then
+            If open IsNot Form AndAlso open.Visible Then
                 Dim text = open.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
                 Dialogs.Add(open.Text & ": " & text?.GetValue(open))
                 If Answers.Count > 0 Then
