@@ -50,6 +50,8 @@ Partial Public Class WordProc
         wordRange = objDoc.Range
         If rtb.SelectionLength > 0 Then
             smain = rtb.SelectedText
+            ' The box pointer starts at the selection, the snapshot pointer at its copy.
+            xpoint = rtb.SelectionStart + 1
         Else
             smain = rtb.Text
         End If
@@ -94,7 +96,7 @@ zzz:
                     End If
                 End If
                 'ENSURE MINIMUM IS GOING UP
-                If xtemp >= (xpoint + 3) Then
+                If xtemp >= (xpoint2 + 3) Then
                     Exit Do
                 End If
                 xpoint = xpoint + 1
@@ -103,9 +105,9 @@ zzz:
             ' The line excludes its line feed. For xpoint2 1 and a line feed at 20, it is 19
             ' characters.
             smain2 = Mid(smain, xpoint2, xtemp - xpoint2)
-            ' Highlights the line in the box, using the box pointer xpoint.
+            ' Highlights the line in the box, starting at the box pointer xpoint.
             rtb.SelectionStart = xpoint - 1
-            rtb.SelectionLength = xtemp - xpoint
+            rtb.SelectionLength = xtemp - xpoint2
             Dim xstemp As String = rtb.SelectedText
             lmain2 = Len(smain2)
 

@@ -16,6 +16,21 @@ Public Class SpellTests
     End Sub
 
     <Fact>
+    Public Sub GoSlowOnASelectionCorrectsOnlyTheSelectedLine()
+        Form.rtb.Text = "Good line one." & vbLf & "Thiss is smal." & vbLf & "Last lyne"
+        Form.rtb.Select(15, 14)
+        Form.spellall()
+        Assert.Equal("Good line one." & vbLf & "Hiss is slam." & vbLf & "Last lyne", Form.rtb.Text)
+    End Sub
+
+    <Fact>
+    Public Sub GoSlowChecksAShortLineAfterALineThatGrew()
+        Form.rtb.Text = "cofee cofee cofee cofee" & vbLf & "teh" & vbLf & "Last lyne"
+        Form.spellall()
+        Assert.Equal("coffee coffee coffee coffee" & vbLf & "the" & vbLf & "Last lune", Form.rtb.Text)
+    End Sub
+
+    <Fact>
     Public Sub JustDoAllGivesTheCorrectedPlainText()
         Form.rtb.Text = "we recieve a lot" & vbLf & "their wierd alot"
         Form.spellall2()
