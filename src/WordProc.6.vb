@@ -370,6 +370,8 @@ bagit:
             ' Keeps everything through "\fs" (s10 is the backslash), then the new value, then the
             ' text after the old digits.
             smain = Mid(smain, 1, s10 + 2) & s1 & Mid(smain, la, length - la + 1)
+            ' The new value can be longer than the old one, and smain with it.
+            length = Len(smain)
             s10 = la
             GoTo getagain
         End If
@@ -481,6 +483,7 @@ dbyenow:
             rtb.SelectionLength = slen - xpoint0
         Else
             rtb.SelectionStart = 0
+            rtb.SelectionLength = 0
         End If
         txtprogress.Visible = False
         If errm <> "" Then
@@ -544,6 +547,7 @@ dbyenow:
             rtb.SelectionLength = oldlen2
         Else
             rtb.SelectionStart = 0
+            rtb.SelectionLength = 0
         End If
         txtprogress.Visible = False
         If errm <> "" Then
@@ -592,14 +596,13 @@ dbyenow:
         ' With no selection the style is set at the caret for following text, taken from the
         ' buttons and the current font and size.
         If rtb.SelectionStart < rtb.TextLength Then rtb.SelectionLength = 1
-        Dim loc As Long
-        loc = rtb.SelectionStart
         nstyle = findstyle()
         statfont = rtb.SelectionFont.Name
         statsize = rtb.SelectionFont.Size
-        giveformat()
-        rtb.SelectionStart = loc
+        ' The character read above is let go before the style is given, so the style is set at
+        ' the caret; setting the selection again afterwards would drop it.
         rtb.SelectionLength = 0
+        giveformat()
         Exit Sub
     End Sub
     ''' <summary>
@@ -744,6 +747,8 @@ bagit:
         s1 = leadblanks(Str(cx))
         If la > 0 And (la - s10) < 8 Then
             smain = Mid(smain, 1, s10 + 2) & s1 & Mid(smain, la, length - la + 1)
+            ' The new value can be longer than the old one, and smain with it.
+            length = Len(smain)
             s10 = la
             GoTo getagain
         End If
