@@ -121,10 +121,10 @@ Partial Public Class WordProc
             style = rtc.SelectionFont.FontFamily.Name
             size = CShort(rtc.SelectionFont.Size)
         Next i
-        If Bold = True Then mystr = mystr & ""
-        If isitalic = True Then mystr = mystr & ""
-        If isunderline = True Then mystr = mystr & ""
-        If first1 = True Then mystr = mystr & ""
+        If Bold = True Then mystr = mystr & "</b>"
+        If isitalic = True Then mystr = mystr & "</i>"
+        If isunderline = True Then mystr = mystr & "</u>"
+        If first1 = True Then mystr = mystr & "</del>"
         mystr = mystr & "</span></html>"
         rtc.Select(first, last)
         Return mystr

@@ -262,6 +262,9 @@ replaceall:
                         GoTo again
                     End If
                     If st1 = mybackslash Then
+                        ' A paragraph's text follows "\par" and its line end directly, as it would
+                        ' follow a space, so text there ends the run.
+                        i = 1
                         ' Single spacing keeps the first \par of a run and deletes the rest.
                         ' Double spacing keeps the first two.
                         If n = 1 Then

@@ -472,6 +472,8 @@ searchagain:
             rtb.SelectionStart = wfound
         End If
         rtb.SelectionLength = length
+        ' As FIND does, the case of the hit is read for the REPLACE that follows.
+        findformat(rtb.SelectedText)
         xpoint = wfound
 endfindnext:
         rtb.Focus()

@@ -12,6 +12,19 @@ Public Class ClipboardTests
     End Sub
 
     <Fact>
+    Public Sub HtmlClosesTheTagsStillOpenAtTheEnd()
+        Form.rtb.Text = "both END"
+        Form.rtb.Select(0, 8)
+        Form.rtb.SelectionFont = New Font(Form.rtb.Font, FontStyle.Bold)
+        Form.rtb.Select(0, 5)
+        Form.rtb.SelectionFont = New Font(Form.rtb.Font, FontStyle.Bold Or FontStyle.Italic)
+        Form.rtb.Select(0, 0)
+        Dim html As String = Form.htmlclipboard()
+        Assert.Contains("><b><i>both </i>END", html)
+        Assert.EndsWith("</b></span></html>", html)
+    End Sub
+
+    <Fact>
     Public Sub TransferCodeGoesThroughTheHtmlScreen()
         Form.rtb.Text = "Hi there"
         Form.mnuclipcode.PerformClick()

@@ -31,4 +31,15 @@ Public Class ConvertTests
         Assert.Equal("Para one" & vbLf & vbLf & "Para two" & vbLf & vbLf & "Para three" & vbLf & vbLf & "Para four", Form.rtb.Text.TrimEnd(ChrW(10)))
         AssertFormatKept()
     End Sub
+
+    <Fact>
+    Public Sub OneWordParagraphsKeepTheirBreaks()
+        Dim text = "Para one has words." & vbLf & "Para two also." & vbLf & vbLf & vbLf & "Para three after two blanks." & vbLf & "Solo" & vbLf & "Next" & vbLf & vbLf & "End here."
+        Form.rtb.Text = text
+        Form.RTFconvertpar(1)
+        Assert.Equal("Para one has words." & vbLf & "Para two also." & vbLf & "Para three after two blanks." & vbLf & "Solo" & vbLf & "Next" & vbLf & "End here.", Form.rtb.Text.TrimEnd(ChrW(10)))
+        Form.rtb.Text = text
+        Form.RTFconvertpar(2)
+        Assert.Equal("Para one has words." & vbLf & vbLf & "Para two also." & vbLf & vbLf & "Para three after two blanks." & vbLf & vbLf & "Solo" & vbLf & vbLf & "Next" & vbLf & vbLf & "End here.", Form.rtb.Text.TrimEnd(ChrW(10)))
+    End Sub
 End Class
