@@ -184,17 +184,15 @@ Afound:
 
     Private Sub OpenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenToolStripMenuItem.Click
         'button dealing with file open needing file type and add path to file 
-        'b is filename  c is file name followed by path
+        'b is filename
         Try
 
             Dim b As New OpenFileDialog
-            Dim c As String
             Dim h As Long
             Dim oldfile As String = rpfile
             b.Filter = "rtf Files|*.rtf|txt files|*.txt|all files|*.*"
             b.Title = "Select an rtf or text File"
             If b.ShowDialog() = DialogResult.OK Then
-                c = b.FileName.Substring(b.FileName.LastIndexOf("."))
                 ' startme stays 0 while the new text goes in, and is set to 1 after this sub on
                 ' both the success and the exception path.
                 startme = 0 'lets us change text without reset save held, set =1 till later

@@ -474,8 +474,8 @@ Partial Public Class WordProc
             If rpfile = "" Or fpath = "" Then
                 saveme()
             Else
-                ' SaveFile with only a path writes RTF, whatever the file's extension is.
-                rtb.SaveFile(rpfile)
+                ' As in saveme: a path containing ".rtf", in any case, is written as RTF, any other as plain text.
+                If InStr(1, rpfile, ".rtf", CompareMethod.Text) > 0 Then rtb.SaveFile(rpfile, RichTextBoxStreamType.RichText) Else rtb.SaveFile(rpfile, RichTextBoxStreamType.PlainText)
                 Me.Text = "cysarex RTF Composer  Loaded file = " + rpfile
                 savelength()
             End If

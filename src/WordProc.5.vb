@@ -75,11 +75,12 @@ Partial Public Class WordProc
         Dim bullet As Boolean = rtc.SelectionBullet
         Dim style As String = rtc.SelectionFont.FontFamily.Name
         Dim size As Short = rtc.SelectionFont.Size
-        Dim first1 As Boolean
+        Dim first1 As Boolean = rtc.SelectionFont.Strikeout
         mystr = mystr & "<span style=" & """" & "font-family: " & style & "; font-size: " & size & "pt; color: " & col & """>"
         If Bold = True Then mystr = mystr & "<b>"
         If isitalic = True Then mystr = mystr & "<i>"
         If isunderline = True Then mystr = mystr & "<u>"
+        If first1 = True Then mystr = mystr & "<del>"
         ' The first character is written before the loop. The loop then compares each later
         ' character with the one before it, so tags are only emitted where formatting changes.
         mystr = mystr & rtc.Text.Substring(0, 1)

@@ -5,10 +5,10 @@ Public Class ClipboardTests
     Public Sub HtmlOpensTheFirstCharactersTagsBeforeIt()
         Form.rtb.Text = "Hi there"
         Form.rtb.Select(0, 2)
-        Form.rtb.SelectionFont = New Font(Form.rtb.Font, FontStyle.Bold Or FontStyle.Underline)
+        Form.rtb.SelectionFont = New Font(Form.rtb.Font, FontStyle.Bold Or FontStyle.Underline Or FontStyle.Strikeout)
         Form.rtb.Select(0, 0)
-        Dim html As String = Form.htmlclipboard()
-        Assert.Contains("""><b><u>Hi</b></u> there", html)
+        Form.ClipHtml.PerformClick()
+        Assert.Contains("""><b><u><del>Hi</b></u></del> there", Clipboard.GetText())
     End Sub
 
     <Fact>

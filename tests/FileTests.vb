@@ -3,7 +3,7 @@ Imports System.IO
 Public Class FileTests
     Inherits FormTest
 
-    Private ReadOnly folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
+    Private ReadOnly folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Guid.NewGuid().ToString("N"))).FullName
 
     Private Sub Open(file As String)
         Answers.Enqueue(file)
@@ -85,12 +85,35 @@ Public Class FileTests
     End Sub
 
     <Fact>
-    Public Sub SaveAsAnUpperCaseRtfNameWritesRtf()
+    Public Sub SaveAsAndThenSaveWriteAnUpperCaseRtfNameAsRtf()
         Dim file = Path.Combine(folder, "NOTES.RTF")
         Form.rtb.Text = "formatted"
+        Form.rtb.Select(0, 4)
+        Form.rtb.SelectionFont = New Font(Form.rtb.Font, FontStyle.Bold)
         Answers.Enqueue(file)
         Form.SaveAsToolStripMenuItem.PerformClick()
         Assert.StartsWith("{\rtf", IO.File.ReadAllText(file))
+        Form.rtb.Select(9, 0)
+        Form.rtb.SelectedText = " more"
+        Form.SaveToolStripMenuItem.PerformClick()
+        Dim reopened As New RichTextBox
+        reopened.LoadFile(file)
+        Assert.StartsWith("formatted more", reopened.Text)
+        reopened.Select(0, 4)
+        Assert.True(reopened.SelectionFont.Bold)
+    End Sub
+
+    <Fact>
+    Public Sub AFileWithNoDotOpensAsPlainTextAndSaveWritesItBack()
+        Dim file = Path.Combine(folder, "noext")
+        IO.File.WriteAllText(file, "first line" & vbLf & "{\b second}")
+        Open(file)
+        Assert.StartsWith("first line" & vbLf & "{\b second}", Form.rtb.Text)
+        Assert.EndsWith(file, Form.Text)
+        Form.rtb.Select(0, 5)
+        Form.rtb.SelectedText = "top"
+        Form.SaveToolStripMenuItem.PerformClick()
+        Assert.StartsWith("top line" & vbLf & "{\b second}", IO.File.ReadAllText(file))
     End Sub
 
     <Fact>
