@@ -342,8 +342,9 @@ Partial Public Class WordProc
         ' does cut
         texttoclipboard()
         ' Only plain text reaches the clipboard before the selection is deleted, so the cut text
-        ' loses its formatting.
-        rtb.SelectedRtf = ""
+        ' loses its formatting. The caret is set again so its format can be read.
+        rtb.SelectedText = ""
+        rtb.SelectionLength = 0
     End Sub
 
     Sub texttoclipboard()

@@ -678,10 +678,11 @@ byefor:
         If (slen = 0) Then Exit Sub
         rtfclip()
         ' The selection is set again before clearing, so the range that was selected when rtfclip
-        ' ran is what gets removed.
+        ' ran is what gets removed; then the caret, so its format can be read.
         rtb.SelectionStart = sstart
         rtb.SelectionLength = slen
-        rtb.SelectedRtf = ""
+        rtb.SelectedText = ""
+        rtb.SelectionLength = 0
     End Sub
 
     Private Sub mnucopyrtf_Click(sender As Object, e As EventArgs) Handles _

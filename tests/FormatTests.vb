@@ -22,6 +22,19 @@ Public Class FormatTests
     End Sub
 
     <Fact>
+    Public Sub CuttingTheWholeTextThenBoldGivesBoldTyping()
+        Form.rtb.Text = "one" & vbLf & "two"
+        Form.rtb.SelectAll()
+        Form.CutToolStripMenuItem.PerformClick()
+        Assert.Equal("one" & vbLf & "two", Clipboard.GetText())
+        Assert.Equal("", Form.rtb.Text)
+        Form.Bold.PerformClick()
+        Type("abc")
+        Form.rtb.Select(0, 3)
+        Assert.True(Form.rtb.SelectionFont.Bold)
+    End Sub
+
+    <Fact>
     Public Sub BoldAtTheCaretLeavesTheTextAndStylesWhatIsTypedNext()
         Form.rtb.Text = "plain words here"
         Form.rtb.Select(6, 0)
