@@ -16,6 +16,8 @@ Public MustInherit Class FormTest
     Private WithEvents closer As New Timer With {.Interval = 100, .Enabled = True}
 
     Protected Sub New()
+        ' Mono's file dialogs fall back to this folder when their last one is gone, and refuse every path without it.
+        IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Desktop))
         Form.Show()
         Application.DoEvents()
     End Sub
