@@ -378,8 +378,8 @@ SkipIt:
             cmdptab.BackColor = brushlight.BackColor
             rtb.SelectionBullet = False
             Dim response As String = InputBox("Start with line 1? or give us a starting number", "Line Numbering", "1")
-            ' A blank answer, or Cancel, which returns "", starts the numbering at 1.
-            If response = "" Then response = "1"
+            ' A blank or non-numeric answer, or Cancel, which returns "", starts the numbering at 1.
+            If Not IsNumeric(response) Then response = "1"
             linenum = Int(response) 'using global memory linenum
         Else
             LineNumber.BackColor = brushlight.BackColor
@@ -393,7 +393,7 @@ SkipIt:
         Dim tt As String = Chr(&H9)
         ' Only Enter (13) adds anything. SendKeys queues its keys, so they arrive after the Enter
         ' itself and land at the start of the new line.
-        If CByte(Asc(e.KeyChar)) = 13 Then
+        If Asc(e.KeyChar) = 13 Then
             ' Checked in this order: asterisk bullet, five spaces, tab, line number, RTF bullet.
             If Bullet.BackColor = Color.LightBlue Then
                 System.Windows.Forms.SendKeys.Send(" +8 ")

@@ -1413,7 +1413,7 @@ Partial Public Class WordProc
         bram(2, b) = "economising"
         b = b + 1
         bram(1, b) = "edema"
-        bram(2, b) = "edoema"
+        bram(2, b) = "oedema"
         b = b + 1
         bram(1, b) = "editorialize"
         bram(2, b) = "editorialise"
@@ -1820,10 +1820,10 @@ Partial Public Class WordProc
         bram(1, b) = "filets"
         bram(2, b) = "fillets"
         b = b + 1
-        bram(1, b) = "filter"
+        bram(1, b) = "philter"
         bram(2, b) = "philtre"
         b = b + 1
-        bram(1, b) = "filters"
+        bram(1, b) = "philters"
         bram(2, b) = "philtres"
         b = b + 1
         bram(1, b) = "finalization"
@@ -3894,10 +3894,10 @@ Partial Public Class WordProc
         bram(1, b) = "pulverizing"
         bram(2, b) = "pulverising"
         b = b + 1
-        bram(1, b) = "pummel"
+        bram(1, b) = "pummeled"
         bram(2, b) = "pummelled"
         b = b + 1
-        bram(1, b) = "pummeled"
+        bram(1, b) = "pummeling"
         bram(2, b) = "pummelling"
         b = b + 1
         bram(1, b) = "quarreled"

@@ -249,6 +249,8 @@ Partial Public Class WordProc
                 Exit While
             End If
         End While
+        ' The dropped line end stays in smain, so the element ends where slig does.
+        xleft = xpoint + Len(slig)
         ' The element spans xpoint0 up to xleft - 1. The delimiter at xleft is kept in smain.
         xpoint0 = xpoint
         xpoint = xleft
@@ -272,7 +274,7 @@ Partial Public Class WordProc
                 ' Near the end of smain, every "\par" is handled as a lone one.
                 If xpoint + 5 < Len(smain) Then
                     xleft = InStr(xpoint, smain, "\par", CompareMethod.Text)
-                    If xleft - xpoint < 5 And xleft > xpoint Then
+                    If xleft - xpoint < 5 And xleft >= xpoint Then
                         ' Mode 3 keeps the first "\par" of a pair and skips its four characters,
                         ' so paired breaks survive while lone ones are removed below.
                         If flg = 3 Then
@@ -391,7 +393,7 @@ Partial Public Class WordProc
         ' applied before filling the size box.
         smallfont = Str(statsize)
         smallfont = leadblanks(smallfont)
-        txtcolor.Text = rtb.SelectionColor.ToKnownColor.ToString
+        txtcolor.Text = ColorTranslator.ToHtml(rtb.SelectionColor)
         ' startme is 0 while the size box is written and always ends at 1.
         startme = 0
         cbosize.Text = smallfont
@@ -504,8 +506,8 @@ Partial Public Class WordProc
         Timer1.Enabled = False
     End Sub
     Sub progressstart()
-        ProgressBar1.Left = rtb.Left + (rtb.Width / 2) + (ProgressBar1.Width / 2)
-        ProgressBar1.Top = rtb.Top + (rtb.Height / 2) + (ProgressBar1.Width / 2)
+        ProgressBar1.Left = rtb.Left + (rtb.Width / 2) - (ProgressBar1.Width / 2)
+        ProgressBar1.Top = rtb.Top + (rtb.Height / 2) - (ProgressBar1.Height / 2)
         ProgressBar1.Value = 0
         ProgressBar1.Visible = True
     End Sub
@@ -549,7 +551,7 @@ Partial Public Class WordProc
             End If
             statfont = rtb.SelectionFont.Name
             statsize = rtb.SelectionFont.Size
-            statcolor = rtb.SelectionColor.ToKnownColor.ToString
+            statcolor = ColorTranslator.ToHtml(rtb.SelectionColor)
             rtb.SelectionLength = ns
         Catch ex As Exception
             MsgBox("Exception 'getformat()': " + vbCrLf + ex.ToString())
@@ -741,9 +743,10 @@ Partial Public Class WordProc
         For mm = 1 To n
             work = Mid(s1, mm, 1)
             charasc = Asc(work)
-            ' A word starts after any character outside codes 65 to 122. The symbols between "Z"
-            ' and "a" count as letters here, and accented letters count as separators.
-            If charasc < 65 Or charasc > 122 Then
+            ' A word starts after any character outside codes 65 to 122 but the apostrophe, as in
+            ' "don't". The symbols between "Z" and "a" count as letters here, and accented letters
+            ' count as separators.
+            If (charasc < 65 Or charasc > 122) And work <> "'" Then
                 mstart = 1
             Else
                 If mstart = 1 Then

@@ -67,14 +67,14 @@ Partial Public Class WordProc
         last = rtc.TextLength
         rtc.Select(0, 1)
         mystr = "<html>"
-        Dim col As String = rtc.SelectionColor.ToKnownColor.ToString
+        Dim col As String = ColorTranslator.ToHtml(rtc.SelectionColor)
         Dim pre As System.Drawing.Color = rtc.SelectionColor
         Dim Bold As Boolean = rtc.SelectionFont.Bold
         Dim isitalic As Boolean = rtc.SelectionFont.Italic
         Dim isunderline As Boolean = rtc.SelectionFont.Underline
         Dim bullet As Boolean = rtc.SelectionBullet
         Dim style As String = rtc.SelectionFont.FontFamily.Name
-        Dim size As Short = rtc.SelectionFont.Size
+        Dim size As Single = rtc.SelectionFont.Size
         Dim first1 As Boolean = rtc.SelectionFont.Strikeout
         mystr = mystr & "<span style=" & """" & "font-family: " & style & "; font-size: " & size & "pt; color: " & col & """>"
         If Bold = True Then mystr = mystr & "<b>"
@@ -83,7 +83,7 @@ Partial Public Class WordProc
         If first1 = True Then mystr = mystr & "<del>"
         ' The first character is written before the loop. The loop then compares each later
         ' character with the one before it, so tags are only emitted where formatting changes.
-        mystr = mystr & rtc.Text.Substring(0, 1)
+        mystr = mystr & Net.WebUtility.HtmlEncode(rtc.Text.Substring(0, 1))
         ' i is 1-based for Mid, while Select and Substring take i - 1 as the 0-based position of
         ' the same character.
         For i = 2 To rtc.Text.Length
@@ -94,7 +94,7 @@ Partial Public Class WordProc
             ' Each "X = Y = False" test reads as (X = Y) = False, so it is true when this
             ' character's colour name, font family or size differs from the previous one. A new
             ' span is then opened with this character's values.
-            If rtc.SelectionColor.ToKnownColor.ToString = col = False Or rtc.SelectionFont.FontFamily.Name = style = False Or rtc.SelectionFont.Size = size = False Then mystr = mystr & "</span><span style=" & """" & "font-family: " & rtc.SelectionFont.FontFamily.Name & "; font-size: " & rtc.SelectionFont.Size & "pt; color: " & rtc.SelectionColor.ToKnownColor.ToString & """>"
+            If ColorTranslator.ToHtml(rtc.SelectionColor) = col = False Or rtc.SelectionFont.FontFamily.Name = style = False Or rtc.SelectionFont.Size = size = False Then mystr = mystr & "</span><span style=" & """" & "font-family: " & rtc.SelectionFont.FontFamily.Name & "; font-size: " & rtc.SelectionFont.Size & "pt; color: " & ColorTranslator.ToHtml(rtc.SelectionColor) & """>"
             ' A tag opens or closes only when a style flips between neighbouring characters. The
             ' previous state is carried forward in the variables reset at the end of each pass.
             If rtc.SelectionFont.Bold = Bold = False Then
@@ -111,8 +111,8 @@ Partial Public Class WordProc
             End If
             ' Every comparison above must use the previous character's values, so they are only
             ' overwritten after this character is written.
-            mystr = mystr & Mid(rtc.Text, i, 1)
-            col = rtc.SelectionColor.ToKnownColor.ToString
+            mystr = mystr & Net.WebUtility.HtmlEncode(Mid(rtc.Text, i, 1))
+            col = ColorTranslator.ToHtml(rtc.SelectionColor)
             pre = rtc.SelectionColor
             Bold = rtc.SelectionFont.Bold
             isitalic = rtc.SelectionFont.Italic
@@ -120,7 +120,7 @@ Partial Public Class WordProc
             first1 = rtc.SelectionFont.Strikeout
             bullet = rtc.SelectionBullet
             style = rtc.SelectionFont.FontFamily.Name
-            size = CShort(rtc.SelectionFont.Size)
+            size = rtc.SelectionFont.Size
         Next i
         If Bold = True Then mystr = mystr & "</b>"
         If isitalic = True Then mystr = mystr & "</i>"
@@ -169,13 +169,13 @@ Partial Public Class WordProc
             If My.Computer.Clipboard.ContainsImage Then checkwidth() : giveformat() : Exit Sub
             myformat = DataFormats.GetFormat(DataFormats.Text)
             rtc.Clear()
-            ' Pasting as plain text into rtc exposes raw RTF markup. If the text holds "\rtf", it
-            ' is inserted into rtb as formatted RTF instead.
+            ' Pasting as plain text into rtc exposes raw RTF markup. If the text begins with "{\rtf",
+            ' it is inserted into rtb as formatted RTF instead.
             rtc.Paste(myformat)
             en = Len(rtc.Text)
             If en Then
-                en = InStr(1, rtc.Text, "\rtf", CompareMethod.Text)
-                If en Then rtb.SelectedRtf = rtc.Text : Exit Sub
+                en = InStr(1, LTrim(rtc.Text), "{\rtf", CompareMethod.Text)
+                If en = 1 Then rtb.SelectedRtf = rtc.Text : Exit Sub
             End If
             ' st and en bracket the inserted text so only that range gets the saved format. The
             ' caret then moves to the end with nothing selected.
@@ -264,7 +264,7 @@ Partial Public Class WordProc
             If dlg.ShowDialog = DialogResult.OK Then
                 ' The open dialog accepts any file. A file that is not an image fails in
                 ' image1.Load and is reported by the Catch.
-                ext = dlg.FileName.Substring(dlg.FileName.LastIndexOf("."))
+                ext = IO.Path.GetExtension(dlg.FileName)
                 image1.Load(dlg.FileName)
                 My.Computer.Clipboard.Clear()
                 ' checkwidth reads the image back from the clipboard, so it must be set here
@@ -290,7 +290,8 @@ Partial Public Class WordProc
         Dim scaleHeight = height / bitmapToResize.Height
 
         graph.ScaleTransform(CSng(scaleWidth), CSng(scaleHeight))
-        graph.DrawImage(bitmapToResize, 0, 0)
+        graph.DrawImage(bitmapToResize, 0, 0, bitmapToResize.Width, bitmapToResize.Height)
+        graph.Dispose()
         Return bmp
     End Function
     Private Sub mnulastimage_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnulastimage.Click

@@ -324,8 +324,14 @@ ldbye:
         startme = 0
         smain = rtb.Text
         rtb.Clear()
-        ' The edited text is parsed as RTF; text that is not valid RTF makes the Rtf setter throw.
-        rtb.Rtf = smain
+        ' The edited text is parsed as RTF; text that is not valid RTF makes the Rtf setter throw,
+        ' and the edited text is then put back for another try.
+        Try
+            rtb.Rtf = smain
+        Catch ex As Exception
+            rtb.Text = smain
+            MsgBox("Exception 'SaveRTFCodeAfterEdit': " + ex.Message)
+        End Try
         startme = 1
     End Sub
     Private Sub ReturnAfterEditNoSaveToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReturnAfterEditNoSaveToolStripMenuItem.Click
@@ -368,8 +374,8 @@ bagit:
         End If
         If la > 0 And (la - s10) < 8 Then
             ' Keeps everything through "\fs" (s10 is the backslash), then the new value, then the
-            ' text after the old digits.
-            smain = Mid(smain, 1, s10 + 2) & s1 & Mid(smain, la, length - la + 1)
+            ' text after the old digits. A word with no digits there, such as "\fswiss", stays.
+            If la > s10 + 3 Then smain = Mid(smain, 1, s10 + 2) & s1 & Mid(smain, la, length - la + 1)
             ' The new value can be longer than the old one, and smain with it.
             length = Len(smain)
             s10 = la
@@ -746,7 +752,8 @@ bagit:
         cx = cx + m 'add m to the font size
         s1 = leadblanks(Str(cx))
         If la > 0 And (la - s10) < 8 Then
-            smain = Mid(smain, 1, s10 + 2) & s1 & Mid(smain, la, length - la + 1)
+            ' As in sizeonly2, a word with no digits after "\fs", such as "\fswiss", stays.
+            If la > s10 + 3 Then smain = Mid(smain, 1, s10 + 2) & s1 & Mid(smain, la, length - la + 1)
             ' The new value can be longer than the old one, and smain with it.
             length = Len(smain)
             s10 = la

@@ -161,8 +161,9 @@ Again:
                 ' The unchanged prefix (xrt) and suffix (xleft) can overlap when a repeated letter
                 ' borders the edit, leaving no middle to replace. For example, "helo" to "hello"
                 ' gives xrt 3 and xleft 2 against a length of 4. Both then back off by 3 (xrt 0,
-                ' xleft 0), so the whole line is replaced on the next pass.
-                If (lmain2 - xrt - xleft) < 1 Then
+                ' xleft 0), so the whole line is replaced on the next pass. They back off too when
+                ' they overlap in the corrected line, as "whattt" to "what" gives xrt 4 and xleft 1.
+                If (lmain2 - xrt - xleft) < 1 Or (x2 - xrt - xleft) < 0 Then
                     xrt = xrt - 3
                     xleft = xleft - 3
                     If xleft < 0 Then
@@ -190,9 +191,12 @@ Again:
 replaceall:
 
                 'CASE WHERE TOO SHORT ALL CHANGED ONLY
-                rtb.SelectionStart = xpoint
+                rtb.SelectionStart = xpoint - 1
                 rtb.SelectionLength = lmain2
                 rtb.SelectedText = smain3
+                ' The pointers step past the line as above.
+                xpoint2 = xpoint2 + lmain2 + 1
+                xpoint = xpoint + x2 + 1
 
             End If
         Catch ex As Exception
@@ -419,7 +423,7 @@ again:
                                 If xzr <= 0 Then
                                     xzr = InStr(1, smain3, "chided", CompareMethod.Text)
                                     If xzr <= 0 Then
-                                        xzr = InStr(1, smain3, "comanded", CompareMethod.Text)
+                                        xzr = InStr(1, smain3, "commanded", CompareMethod.Text)
                                         If xzr <= 0 Then
                                             xzr = InStr(1, smain3, "cried", CompareMethod.Text)
                                             If xzr <= 0 Then

@@ -372,7 +372,7 @@ Partial Public Class WordProc
     Private Sub txtfind_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtfind.KeyPress
 
         ' 27 is Escape, which clears the box.
-        Select Case CByte(Asc(e.KeyChar))
+        Select Case Asc(e.KeyChar)
             Case 27
                 txtfind.Text = ""
         End Select
@@ -388,7 +388,7 @@ Partial Public Class WordProc
 
     Private Sub txtreplace_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtreplace.KeyPress
 
-        Select Case CByte(Asc(e.KeyChar))
+        Select Case Asc(e.KeyChar)
             Case 27
                 txtreplace.Text = ""
         End Select

@@ -25,6 +25,15 @@ Public Class ClipboardTests
     End Sub
 
     <Fact>
+    Public Sub HtmlGivesEachSpanTheColourOfItsText()
+        Form.rtb.Text = "red rest"
+        Form.rtb.Select(0, 3)
+        Form.rtb.SelectionColor = Color.Red
+        Form.rtb.Select(0, 0)
+        Assert.Contains("color: #FF0000"">red</span>", Form.htmlclipboard())
+    End Sub
+
+    <Fact>
     Public Sub TransferCodeGoesThroughTheHtmlScreen()
         Form.rtb.Text = "Hi there"
         Form.mnuclipcode.PerformClick()

@@ -33,6 +33,14 @@ Public Class ConvertTests
     End Sub
 
     <Fact>
+    Public Sub AmericanToBritishLeavesFilterAndGivesPhiltre()
+        Form.rtb.Text = "filter the philter"
+        Answers.Enqueue("No")
+        Form.ConvertA2B.PerformClick()
+        Assert.Equal("filter the philtre", Form.rtb.Text)
+    End Sub
+
+    <Fact>
     Public Sub OneWordParagraphsKeepTheirBreaks()
         Dim text = "Para one has words." & vbLf & "Para two also." & vbLf & vbLf & vbLf & "Para three after two blanks." & vbLf & "Solo" & vbLf & "Next" & vbLf & vbLf & "End here."
         Form.rtb.Text = text

@@ -4,7 +4,8 @@ Imports System.Reflection
 ''' Shows a new WordProc for each test, as the program starts it, and disposes of it after.
 ''' A message box that opens meanwhile is closed at once and its title and text kept in Dialogs, so that
 ''' a test that reaches one goes on instead of waiting for a click. While Answers holds one, a dialog
-''' is answered instead: a message box by the button of that text, a file dialog with that file's path.
+''' is answered instead: a message box by the button of that text, a file dialog with that file's path,
+''' an InputBox by typing it.
 ''' A hidden form, such as Mono's print status window after printing, is left alone.
 ''' </summary>
 Public MustInherit Class FormTest
@@ -43,11 +44,15 @@ Public MustInherit Class FormTest
             controls.AddRange(controls(index).Controls.Cast(Of Control))
         Next
         Dim fileName = controls.OfType(Of ComboBox).FirstOrDefault(Function(box) box.DropDownStyle = ComboBoxStyle.DropDown)
+        Dim replyButton = controls.OfType(Of Button).FirstOrDefault(Function(button) button.Text.Replace("&", "") = reply)
         If fileName IsNot Nothing Then
             fileName.Text = reply
             CType(dialog.AcceptButton, Button).PerformClick()
+        ElseIf replyButton IsNot Nothing Then
+            replyButton.PerformClick()
         Else
-            controls.OfType(Of Button).First(Function(button) button.Text.Replace("&", "") = reply).PerformClick()
+            controls.OfType(Of TextBox).First().Text = reply
+            CType(dialog.AcceptButton, Button).PerformClick()
         End If
     End Sub
 

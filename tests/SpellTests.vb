@@ -31,6 +31,28 @@ Public Class SpellTests
     End Sub
 
     <Fact>
+    Public Sub GoSlowTakesRepeatedLettersOutOfALine()
+        Form.rtb.Text = "so whattt now"
+        Form.spellall()
+        Assert.Equal("so what now", Form.rtb.Text)
+        Assert.Empty(Dialogs)
+    End Sub
+
+    ' A change within a run of one letter leaves no unchanged middle, so the whole line is replaced.
+    <Fact>
+    Public Sub GoSlowReplacesAWholeLineInPlaceAndMovesOn()
+        Form.rtb.Text = "aaaaaaaa" & vbLf & "next"
+        Form.smain2 = "aaaaaaaa"
+        Form.lmain2 = 8
+        Form.smain3 = "aaaaaaa"
+        Form.xpoint = 1
+        Form.xpoint2 = 1
+        Form.spellsave()
+        Assert.Equal("aaaaaaa" & vbLf & "next", Form.rtb.Text)
+        Assert.Equal({10L, 9L}, {Form.xpoint2, Form.xpoint})
+    End Sub
+
+    <Fact>
     Public Sub JustDoAllGivesTheCorrectedPlainText()
         Form.rtb.Text = "we recieve a lot" & vbLf & "their wierd alot"
         Form.spellall2()

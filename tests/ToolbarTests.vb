@@ -55,6 +55,14 @@ Public Class ToolbarTests
     End Sub
 
     <Fact>
+    Public Sub LineNumbersStartAtOneForAnAnswerThatIsNoNumber()
+        Answers.Enqueue("abc")
+        Form.LineNumber.PerformClick()
+        Assert.Equal(Color.LightBlue, Form.LineNumber.BackColor)
+        Assert.Equal(1, Form.linenum)
+    End Sub
+
+    <Fact>
     Public Sub LargeMakesAllText17Point()
         Form.rtb.Text = "small" & vbLf & "big"
         Form.rtb.Select(0, 5)
