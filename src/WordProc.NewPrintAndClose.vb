@@ -4,15 +4,6 @@ Imports System.Drawing.Drawing2D
 Partial Public Class WordProc
     Inherits System.Windows.Forms.Form
 
-    'Required by the Windows Form Designer
-
-#Region "Control fields (StringToPrint, PrintFont, PrintDocument1, PrintDialog1, PrintPreviewDialog1, PrintPageSettings, PageSetupDialog1)"
-
-
-
-#End Region
-
-
 #Region "Find and Replace"
 
     ''' <summary>
@@ -123,7 +114,7 @@ Partial Public Class WordProc
 #End Region
 
 
-#Region "Creating New Documents, Fax Cover Sheet Formats, Inserting Date Formats (NewToolStripMenuItem_Click, makenew, fax1, LoadFaxFormToolStripMenuItem_Click_1, formend, InsertDateMonthDayYearToolStripMenuItem_Click, InsertDateDayMonthYearToolStripMenuItem_Click, InsertDateMonthDayYearToolStripMenuItem1_Click, InsertDateDayMonthYearToolStripMenuItem1_Click, insertdate)"
+#Region "Creating New Documents, Fax Cover Sheet Formats, Inserting Date Formats"
 
     Private Sub NewToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles NewToolStripMenuItem.Click
 
@@ -367,7 +358,7 @@ Partial Public Class WordProc
 #End Region
 
 
-#Region "Other Text Box Responses (txtfind_KeyPress, txtreplace_KeyPress, txtfind_TextChanged, txtreplace_TextChanged)"
+#Region "Other Text Box Responses"
 
     Private Sub txtfind_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtfind.KeyPress
 
@@ -404,7 +395,7 @@ Partial Public Class WordProc
 #End Region
 
 
-#Region "Left Margin Routine (goleft)"
+#Region "Left Margin Routine"
 
     Public Sub goleft()
 
@@ -418,7 +409,7 @@ Partial Public Class WordProc
 #End Region
 
 
-#Region "Changes in Document that should trigger Save When Exit Program (startrtf, starttext, savelength, change, WordProc_FormClosing)"
+#Region "Changes in Document that should trigger Save When Exit Program"
 
 
 
@@ -479,7 +470,7 @@ Partial Public Class WordProc
 #End Region
 
 
-#Region "Double Space Wordwrap Removal (DblSpaceWwToSingleToolStripMenuItem_Click, PWwToSingleToolStripMenuItem_Click)"
+#Region "Double Space Wordwrap Removal"
 
     Private Sub DblSpaceWwToSingleToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles DblSpaceWwToSingleToolStripMenuItem.Click
 
