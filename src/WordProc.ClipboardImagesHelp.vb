@@ -3,7 +3,7 @@ Option Explicit On
 Partial Public Class WordProc
     Inherits System.Windows.Forms.Form
 
-    Private mypic As Cursor
+    Private savedcursor As Cursor
 
     Private Sub HELPOnClipCodesToolStripMenuItem_Click(ByVal Sender As Object, ByVal e As EventArgs) Handles HELPOnClipCodesToolStripMenuItem.Click
         MsgBox("f12 TRANSFER Code for bold, italics, more to email and other" & vbLf & "f11 TEXT only is the safest, no bold, italics, color, other" & vbLf & "Alt-c  RTF code includes the hidden commands to make RTF work" & vbLf & "f8  HTML code would go into html code areas only." & vbLf & vbLf & "Best not to change the screen or click it after you begin." & vbLf & "When done, use 'ctrl v' to paste where you wish it.", MsgBoxStyle.Information, "Clipboard options")
@@ -69,18 +69,18 @@ Partial Public Class WordProc
         mystr = "<html>"
         Dim col As String = ColorTranslator.ToHtml(rtc.SelectionColor)
         Dim pre As System.Drawing.Color = rtc.SelectionColor
-        Dim Bold As Boolean = rtc.SelectionFont.Bold
+        Dim isbold As Boolean = rtc.SelectionFont.Bold
         Dim isitalic As Boolean = rtc.SelectionFont.Italic
         Dim isunderline As Boolean = rtc.SelectionFont.Underline
         Dim bullet As Boolean = rtc.SelectionBullet
         Dim style As String = rtc.SelectionFont.FontFamily.Name
         Dim size As Single = rtc.SelectionFont.Size
-        Dim first1 As Boolean = rtc.SelectionFont.Strikeout
+        Dim isstrikeout As Boolean = rtc.SelectionFont.Strikeout
         mystr = mystr & "<span style=" & """" & "font-family: " & style & "; font-size: " & size & "pt; color: " & col & """>"
-        If Bold = True Then mystr = mystr & "<b>"
+        If isbold = True Then mystr = mystr & "<b>"
         If isitalic = True Then mystr = mystr & "<i>"
         If isunderline = True Then mystr = mystr & "<u>"
-        If first1 = True Then mystr = mystr & "<del>"
+        If isstrikeout = True Then mystr = mystr & "<del>"
         ' The first character is written before the loop. The loop then compares each later
         ' character with the one before it, so tags are only emitted where formatting changes.
         mystr = mystr & Net.WebUtility.HtmlEncode(rtc.Text.Substring(0, 1))
@@ -97,7 +97,7 @@ Partial Public Class WordProc
             If ColorTranslator.ToHtml(rtc.SelectionColor) = col = False Or rtc.SelectionFont.FontFamily.Name = style = False Or rtc.SelectionFont.Size = size = False Then mystr = mystr & "</span><span style=" & """" & "font-family: " & rtc.SelectionFont.FontFamily.Name & "; font-size: " & rtc.SelectionFont.Size & "pt; color: " & ColorTranslator.ToHtml(rtc.SelectionColor) & """>"
             ' A tag opens or closes only when a style flips between neighbouring characters. The
             ' previous state is carried forward in the variables reset at the end of each pass.
-            If rtc.SelectionFont.Bold = Bold = False Then
+            If rtc.SelectionFont.Bold = isbold = False Then
                 If rtc.SelectionFont.Bold = False Then mystr = mystr & "</b>" Else mystr = mystr & "<b>"
             End If
             If rtc.SelectionFont.Italic = isitalic = False Then
@@ -106,7 +106,7 @@ Partial Public Class WordProc
             If rtc.SelectionFont.Underline = isunderline = False Then
                 If rtc.SelectionFont.Underline = False Then mystr = mystr & "</u>" Else mystr = mystr & "<u>"
             End If
-            If rtc.SelectionFont.Strikeout = first1 = False Then
+            If rtc.SelectionFont.Strikeout = isstrikeout = False Then
                 If rtc.SelectionFont.Strikeout = False Then mystr = mystr & "</del>" Else mystr = mystr & "<del>"
             End If
             ' Every comparison above must use the previous character's values, so they are only
@@ -114,18 +114,18 @@ Partial Public Class WordProc
             mystr = mystr & Net.WebUtility.HtmlEncode(Mid(rtc.Text, i, 1))
             col = ColorTranslator.ToHtml(rtc.SelectionColor)
             pre = rtc.SelectionColor
-            Bold = rtc.SelectionFont.Bold
+            isbold = rtc.SelectionFont.Bold
             isitalic = rtc.SelectionFont.Italic
             isunderline = rtc.SelectionFont.Underline
-            first1 = rtc.SelectionFont.Strikeout
+            isstrikeout = rtc.SelectionFont.Strikeout
             bullet = rtc.SelectionBullet
             style = rtc.SelectionFont.FontFamily.Name
             size = rtc.SelectionFont.Size
         Next i
-        If Bold = True Then mystr = mystr & "</b>"
+        If isbold = True Then mystr = mystr & "</b>"
         If isitalic = True Then mystr = mystr & "</i>"
         If isunderline = True Then mystr = mystr & "</u>"
-        If first1 = True Then mystr = mystr & "</del>"
+        If isstrikeout = True Then mystr = mystr & "</del>"
         mystr = mystr & "</span></html>"
         rtc.Select(first, last)
         Return mystr
@@ -151,7 +151,7 @@ Partial Public Class WordProc
     Private Sub rtb_MouseUp(ByVal sender As Object, ByVal e As MouseEventArgs) Handles rtb.MouseUp
         If FormatBrush.BackColor = Color.Red Then formattestoutput()
         If rtb.SelectionType = RichTextBoxSelectionTypes.Object Then
-            mypic = rtb.Cursor
+            savedcursor = rtb.Cursor
             rtb.Cursor = Cursors.SizeAll
         Else
             rtb.Cursor = Cursors.Default
@@ -350,7 +350,7 @@ Partial Public Class WordProc
         image1.Image = image2.Image
         cmdplus.Focus()
     End Sub
-    Private Sub cmdStandard_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles cmdplus.KeyPress
+    Private Sub cmdplus_KeyPress(ByVal sender As Object, ByVal e As KeyPressEventArgs) Handles cmdplus.KeyPress
         photokey(Asc(e.KeyChar))
     End Sub
     Public Sub photokey(ByVal keyascii)
@@ -515,7 +515,7 @@ Partial Public Class WordProc
             dic.Add(bram(1, i), bram(2, i))
         Next i
     End Sub
-    Private Sub COnvertB2A_Click(ByVal sender As Object, ByVal e As EventArgs) Handles COnvertB2A.Click
+    Private Sub COnvertB2A_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ConvertB2A.Click
         britamerican()
     End Sub
     Public Sub britamerican()

@@ -2,7 +2,7 @@ Partial Class WordProc
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents ConvertSpell As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents COnvertB2A As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ConvertB2A As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ConvertA2B As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ConvertReset As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents txtfind As System.Windows.Forms.TextBox

@@ -1,8 +1,6 @@
 Partial Public Class WordProc
     Inherits System.Windows.Forms.Form
 
-    Private savedcursor As System.Windows.Forms.Cursor
-
     ''' <summary>
     ''' m is the spacing mode. With 2 a sentence end asks spaceadd(2) and a third space counts as
     ''' extra; with 1 it asks spaceadd(1) and a second space counts as extra. state is 0 in text, 1
@@ -551,7 +549,7 @@ endfindnext:
         rtb.SelectionLength = 0
     End Sub
 
-    Private Sub cndreplaceall_Click(sender As Object, e As EventArgs) Handles cmdreplaceall.Click
+    Private Sub cmdreplaceall_Click(sender As Object, e As EventArgs) Handles cmdreplaceall.Click
         smain = rtb.Text
         Dim wfound As Long
         Dim s1, s2 As String

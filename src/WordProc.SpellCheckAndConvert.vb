@@ -5,10 +5,10 @@ Partial Public Class WordProc
 
     ''' <summary>
     ''' Checks the selection, or the whole text when nothing is selected, in one pass through a
-    ''' hidden Word document. mythread 1 records that only the selection is replaced.
+    ''' hidden Word document. selectiononly 1 records that only the selection is replaced.
     ''' </summary>
     Sub spellall2()
-        Dim mythread As Integer = 0
+        Dim selectiononly As Integer = 0
         Dim newWordapp As New Word.Application
         newWordapp.Visible = False
         Dim objDocs As Word.Documents = newWordapp.Documents
@@ -17,14 +17,14 @@ Partial Public Class WordProc
         wordRange = objDoc.Range
         If rtb.SelectionLength > 0 Then
             wordRange.Text = rtb.SelectedText
-            mythread = 1
+            selectiononly = 1
         Else
             wordRange.Text = rtb.Text
         End If
         objDoc.Activate()
         objDoc.CheckSpelling()
         Dim mychar() As Char = New Char() {ChrW(13), ChrW(10)}
-        If mythread = 1 Then
+        If selectiononly = 1 Then
             ' Trim removes the paragraph mark Word adds at the end. Carriage returns and line
             ' feeds at either end of the original text are removed as well.
             rtb.SelectedText = objDoc.Range.Text.Trim(mychar)
@@ -134,21 +134,21 @@ zzz:
                 If xmin1 > x2 Then
                     xmin1 = x2
                 End If
-                Dim xleft As Long = 0
-                Dim xrt As Long = 0
+                Dim xsuffix As Long = 0
+                Dim xprefix As Long = 0
                 Dim loopflag As Byte = 0
-                ' xleft counts characters matching from the right end and xrt from the left, each
-                ' bounded by the shorter string.
+                ' xsuffix counts characters matching from the right end and xprefix from the left,
+                ' each bounded by the shorter string.
                 For i = 0 To xmin1 - 1
                     If Mid(smain2, x1 - i, 1) = Mid(smain3, x2 - i, 1) Then
-                        xleft = xleft + 1
+                        xsuffix = xsuffix + 1
                     Else
                         Exit For
                     End If
                 Next
                 For i = 1 To xmin1
                     If Mid(smain2, i, 1) = Mid(smain3, i, 1) Then
-                        xrt = xrt + 1
+                        xprefix = xprefix + 1
                     Else
                         Exit For
                     End If
@@ -158,28 +158,28 @@ Again:
                 If loopflag > 1 Then
                     GoTo replaceall
                 End If
-                ' The unchanged prefix (xrt) and suffix (xleft) can overlap when a repeated letter
-                ' borders the edit, leaving no middle to replace. For example, "helo" to "hello"
-                ' gives xrt 3 and xleft 2 against a length of 4. Both then back off by 3 (xrt 0,
-                ' xleft 0), so the whole line is replaced on the next pass. They back off too when
-                ' they overlap in the corrected line, as "whattt" to "what" gives xrt 4 and xleft 1.
-                If (lmain2 - xrt - xleft) < 1 Or (x2 - xrt - xleft) < 0 Then
-                    xrt = xrt - 3
-                    xleft = xleft - 3
-                    If xleft < 0 Then
-                        xleft = 0
+                ' The unchanged prefix and suffix can overlap when a repeated letter borders the
+                ' edit, leaving no middle to replace. For example, "helo" to "hello" gives xprefix 3
+                ' and xsuffix 2 against a length of 4. Both then back off by 3 (xprefix 0, xsuffix
+                ' 0), so the whole line is replaced on the next pass. They back off too when they
+                ' overlap in the corrected line, as "whattt" to "what" gives xprefix 4 and xsuffix 1.
+                If (lmain2 - xprefix - xsuffix) < 1 Or (x2 - xprefix - xsuffix) < 0 Then
+                    xprefix = xprefix - 3
+                    xsuffix = xsuffix - 3
+                    If xsuffix < 0 Then
+                        xsuffix = 0
                     End If
-                    If xrt < xleft Then
-                        xrt = 0
+                    If xprefix < xsuffix Then
+                        xprefix = 0
                     End If
                     loopflag = loopflag + 1
                     GoTo Again
                 End If
                 ' Only the differing middle is overwritten, so the unchanged characters at both
                 ' ends keep their formatting.
-                rtb.SelectionStart = xpoint - 1 + xrt
-                rtb.SelectionLength = lmain2 - xrt - xleft
-                rtb.SelectedText = Mid(smain3, xrt + 1, x2 - xrt - xleft)
+                rtb.SelectionStart = xpoint - 1 + xprefix
+                rtb.SelectionLength = lmain2 - xprefix - xsuffix
+                rtb.SelectedText = Mid(smain3, xprefix + 1, x2 - xprefix - xsuffix)
                 ' The snapshot pointer moves by the original line length and the box pointer by
                 ' the corrected length, each plus one for the line feed. This keeps xpoint in step
                 ' with the edited text. For "helo" to "hello" starting at 1, xpoint2 becomes 6 and
@@ -219,9 +219,9 @@ replaceall:
         Dim xpoint As Long
         Dim myp As String
         Dim xasc As Integer
-        Dim mybackslash As String = "\par"
-        Dim mybackslash2 As String = "\pard"
-        Dim myparslash As String = mybackslash + vbCrLf
+        Dim mypar As String = "\par"
+        Dim mypard As String = "\pard"
+        Dim myparline As String = mypar + vbCrLf
         Dim i As Byte
         Dim ltemp As Long
         Dim iflag As Integer
@@ -239,7 +239,7 @@ replaceall:
                     Exit Do
                 End If
                 iflag = 0
-                xpoint = InStr(xpoint, smain, mybackslash, CompareMethod.Text)
+                xpoint = InStr(xpoint, smain, mypar, CompareMethod.Text)
                 If xpoint = 0 Then
                     Exit Do
                 End If
@@ -261,11 +261,11 @@ replaceall:
                         End If
                     End If
                     'IF NOT SKIP BECAUSE THIS IS MORE PAR MARKER
-                    If st2 = mybackslash2 Then
+                    If st2 = mypard Then
                         xpoint = xpoint + 5
                         GoTo again
                     End If
-                    If st1 = mybackslash Then
+                    If st1 = mypar Then
                         ' A paragraph's text follows "\par" and its line end directly, as it would
                         ' follow a space, so text there ends the run.
                         i = 1
@@ -274,7 +274,7 @@ replaceall:
                         If n = 1 Then
                             If iflag = 1 Then
                                 ' Cuts "\par" plus its two-character line end (6 characters, as in
-                                ' myparslash). The kept length ltemp - xpoint - 5 is exactly the
+                                ' myparline). The kept length ltemp - xpoint - 5 is exactly the
                                 ' rest of the string after those 6.
                                 smain = Mid(smain, 1, xpoint - 1) + Mid(smain, (xpoint + 6), (ltemp - xpoint - 5))
                                 ltemp = ltemp - 6
@@ -311,7 +311,7 @@ replaceall:
                                     ' For double spacing, a run with only one \par gets a second
                                     ' one inserted ahead of it at xtemp. xpoint moves by 6 so it
                                     ' still points at the same character.
-                                    smain = Mid(smain, 1, xtemp - 1) + myparslash + Mid(smain, xtemp, (ltemp - xtemp + 1))
+                                    smain = Mid(smain, 1, xtemp - 1) + myparline + Mid(smain, xtemp, (ltemp - xtemp + 1))
                                     ltemp = ltemp + 6
                                     xpoint = xpoint + 6
                                 End If
@@ -540,7 +540,7 @@ again:
                     ' example, 98 "b" becomes 66 "B".
                     xasc2 = xasc2 - 32
                     xtemp0 = Chr(xasc2)
-                    Dim fontcolor As Color = rtb.SelectionBackColor
+                    Dim cback As Color = rtb.SelectionBackColor
                     rtb.SelectionBackColor = Color.Yellow
                     xasc2 = MsgBox("Capitalize this letter to:  " + xtemp0 + "  ?", MsgBoxStyle.YesNoCancel, "Capitalize me?")
                     ' 6 is Yes and 2 is Cancel. Cancel sets askchange to 2, and No changes
@@ -553,7 +553,7 @@ again:
                     ' The earlier background colour is restored whatever the answer.
                     rtb.SelectionStart = xpoint - 1
                     rtb.SelectionLength = 1
-                    rtb.SelectionBackColor = fontcolor
+                    rtb.SelectionBackColor = cback
                 End If
             End If
         End If

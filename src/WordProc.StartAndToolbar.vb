@@ -184,34 +184,34 @@ Afound:
 
     Private Sub OpenToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OpenToolStripMenuItem.Click
         'button dealing with file open needing file type and add path to file 
-        'b is filename
+        'dlg is the file dialog
         Try
 
-            Dim b As New OpenFileDialog
+            Dim dlg As New OpenFileDialog
             Dim h As Long
             Dim oldfile As String = rpfile
-            b.Filter = "rtf Files|*.rtf|txt files|*.txt|all files|*.*"
-            b.Title = "Select an rtf or text File"
-            If b.ShowDialog() = DialogResult.OK Then
+            dlg.Filter = "rtf Files|*.rtf|txt files|*.txt|all files|*.*"
+            dlg.Title = "Select an rtf or text File"
+            If dlg.ShowDialog() = DialogResult.OK Then
                 ' startme stays 0 while the new text goes in, and is set to 1 after this sub on
                 ' both the success and the exception path.
                 startme = 0 'lets us change text without reset save held, set =1 till later
-                rpfile = b.FileName 'Used with readrtf stream command when loading rtb
+                rpfile = dlg.FileName 'Used with readrtf stream command when loading rtb
                 getnamepath()
-                'this sets fname = b.Filename all shifts later
+                'this sets fname = dlg.FileName all shifts later
                 getext(fname)
                 If fext = "" Then
                     makenew()
                     h = Len(rpfile)
                     If InStr(1, rpfile, ".rtf", CompareMethod.Text) > 0 Then
-                        rtb.LoadFile(b.FileName)
+                        rtb.LoadFile(dlg.FileName)
 
                     ElseIf InStr(1, rpfile, ".txt", CompareMethod.Text) > 0 Then
-                        rtb.LoadFile(b.FileName, RichTextBoxStreamType.PlainText)
+                        rtb.LoadFile(dlg.FileName, RichTextBoxStreamType.PlainText)
                     ElseIf InStr(1, rpfile, ".csv", CompareMethod.Text) > 0 Then
-                        rtb.LoadFile(b.FileName, RichTextBoxStreamType.PlainText)
+                        rtb.LoadFile(dlg.FileName, RichTextBoxStreamType.PlainText)
                     Else
-                        rtb.LoadFile(b.FileName, RichTextBoxStreamType.PlainText)
+                        rtb.LoadFile(dlg.FileName, RichTextBoxStreamType.PlainText)
                     End If
 
                 Else ' this is an extension specific file load
@@ -220,10 +220,10 @@ Afound:
                     fext = smallletters(fext)
                     If fext = ".rtf" Then
                         makenew()
-                        rtb.LoadFile(b.FileName)
+                        rtb.LoadFile(dlg.FileName)
                     ElseIf fext = ".txt" Or fext = ".csv" Then
                         makenew()
-                        rtb.LoadFile(b.FileName, RichTextBoxStreamType.PlainText)
+                        rtb.LoadFile(dlg.FileName, RichTextBoxStreamType.PlainText)
 
 
                     ElseIf fext = ".jpg" Or fext = ".jpeg" Or fext = ".bmp" Or fext = ".gif" Or fext = ".png" Or fext = ".ico" Then
@@ -242,7 +242,7 @@ Afound:
 
                     Else ' with text we are not discriminating yet  
                         makenew()
-                        rtb.LoadFile(b.FileName, RichTextBoxStreamType.PlainText)
+                        rtb.LoadFile(dlg.FileName, RichTextBoxStreamType.PlainText)
 
                     End If
                 End If

@@ -17,7 +17,7 @@ Partial Class WordProc
     Friend WithEvents LineNumber As System.Windows.Forms.Button
     Friend WithEvents FormatBrush As System.Windows.Forms.Button
     Friend WithEvents rtb As System.Windows.Forms.RichTextBox
-    Friend WithEvents ChangeCase As System.Windows.Forms.MenuStrip
+    Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
     Friend WithEvents FileToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents NewToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents OpenToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -24,7 +24,7 @@ Partial Class WordProc
         Me.LineNumber = New System.Windows.Forms.Button()
         Me.FormatBrush = New System.Windows.Forms.Button()
         Me.rtb = New System.Windows.Forms.RichTextBox()
-        Me.ChangeCase = New System.Windows.Forms.MenuStrip()
+        Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
         Me.FileToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.NewToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OpenToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -100,7 +100,7 @@ Partial Class WordProc
         Me.ConvertSpell = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnu2spaces = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator9 = New System.Windows.Forms.ToolStripSeparator()
-        Me.COnvertB2A = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ConvertB2A = New System.Windows.Forms.ToolStripMenuItem()
         Me.ConvertA2B = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator6 = New System.Windows.Forms.ToolStripSeparator()
         Me.ConvertReset = New System.Windows.Forms.ToolStripMenuItem()
@@ -204,7 +204,7 @@ Partial Class WordProc
         Me.FindReplaceToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.DblSpaceWwToSingleToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.PWwToSingleToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.ChangeCase.SuspendLayout()
+        Me.MenuStrip1.SuspendLayout()
         CType(Me.image1, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.image2, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.imghelp1, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -371,14 +371,14 @@ Partial Class WordProc
         Me.rtb.TabIndex = 18
         Me.rtb.Text = ""
         '
-        'ChangeCase
+        'MenuStrip1
         '
-        Me.ChangeCase.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem, Me.EditToolStripMenuItem, Me.Insertmenu, Me.gotomenu, Me.Changecasemenu, Me.Clipboard, Me.Convert, Me.FindReplaceToolStripMenuItem, Me.mnucolor, Me.HelpToolStripMenuItem})
-        Me.ChangeCase.Location = New System.Drawing.Point(0, 0)
-        Me.ChangeCase.Name = "ChangeCase"
-        Me.ChangeCase.Size = New System.Drawing.Size(787, 24)
-        Me.ChangeCase.TabIndex = 19
-        Me.ChangeCase.Text = "MenuStrip1"
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.FileToolStripMenuItem, Me.EditToolStripMenuItem, Me.Insertmenu, Me.gotomenu, Me.Changecasemenu, Me.Clipboard, Me.Convert, Me.FindReplaceToolStripMenuItem, Me.mnucolor, Me.HelpToolStripMenuItem})
+        Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
+        Me.MenuStrip1.Name = "MenuStrip1"
+        Me.MenuStrip1.Size = New System.Drawing.Size(787, 24)
+        Me.MenuStrip1.TabIndex = 19
+        Me.MenuStrip1.Text = "MenuStrip1"
         '
         'FileToolStripMenuItem
         '
@@ -812,7 +812,7 @@ Partial Class WordProc
         '
         'Convert
         '
-        Me.Convert.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ConvertElim, Me.ConvertWW1, Me.ConvertWW2, Me.mnuwordwrap, Me.ToolStripSeparator8, Me.ConvertSpell, Me.mnu2spaces, Me.ToolStripSeparator9, Me.COnvertB2A, Me.ConvertA2B, Me.ToolStripSeparator6, Me.ConvertReset, Me.mnuseveral})
+        Me.Convert.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.ConvertElim, Me.ConvertWW1, Me.ConvertWW2, Me.mnuwordwrap, Me.ToolStripSeparator8, Me.ConvertSpell, Me.mnu2spaces, Me.ToolStripSeparator9, Me.ConvertB2A, Me.ConvertA2B, Me.ToolStripSeparator6, Me.ConvertReset, Me.mnuseveral})
         Me.Convert.Name = "Convert"
         Me.Convert.Size = New System.Drawing.Size(61, 20)
         Me.Convert.Text = "Convert"
@@ -865,11 +865,11 @@ Partial Class WordProc
         Me.ToolStripSeparator9.Name = "ToolStripSeparator9"
         Me.ToolStripSeparator9.Size = New System.Drawing.Size(272, 6)
         '
-        'COnvertB2A
+        'ConvertB2A
         '
-        Me.COnvertB2A.Name = "COnvertB2A"
-        Me.COnvertB2A.Size = New System.Drawing.Size(275, 22)
-        Me.COnvertB2A.Text = "British to American Spelling"
+        Me.ConvertB2A.Name = "ConvertB2A"
+        Me.ConvertB2A.Size = New System.Drawing.Size(275, 22)
+        Me.ConvertB2A.Text = "British to American Spelling"
         '
         'ConvertA2B
         '
@@ -1592,13 +1592,13 @@ Partial Class WordProc
         Me.Controls.Add(Me.cmdleft)
         Me.Controls.Add(Me.cbosize)
         Me.Controls.Add(Me.cbofont)
-        Me.Controls.Add(Me.ChangeCase)
+        Me.Controls.Add(Me.MenuStrip1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
-        Me.MainMenuStrip = Me.ChangeCase
+        Me.MainMenuStrip = Me.MenuStrip1
         Me.Name = "WordProc"
         Me.Text = "cysarex RTF ""Composer"""
-        Me.ChangeCase.ResumeLayout(False)
-        Me.ChangeCase.PerformLayout()
+        Me.MenuStrip1.ResumeLayout(False)
+        Me.MenuStrip1.PerformLayout()
         CType(Me.image1, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.image2, System.ComponentModel.ISupportInitialize).EndInit()
         CType(Me.imghelp1, System.ComponentModel.ISupportInitialize).EndInit()
