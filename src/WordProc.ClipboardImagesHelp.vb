@@ -68,11 +68,9 @@ Partial Public Class WordProc
         rtc.Select(0, 1)
         mystr = "<html>"
         Dim col As String = ColorTranslator.ToHtml(rtc.SelectionColor)
-        Dim pre As System.Drawing.Color = rtc.SelectionColor
         Dim isbold As Boolean = rtc.SelectionFont.Bold
         Dim isitalic As Boolean = rtc.SelectionFont.Italic
         Dim isunderline As Boolean = rtc.SelectionFont.Underline
-        Dim bullet As Boolean = rtc.SelectionBullet
         Dim style As String = rtc.SelectionFont.FontFamily.Name
         Dim size As Single = rtc.SelectionFont.Size
         Dim isstrikeout As Boolean = rtc.SelectionFont.Strikeout
@@ -113,12 +111,10 @@ Partial Public Class WordProc
             ' overwritten after this character is written.
             mystr = mystr & Net.WebUtility.HtmlEncode(Mid(rtc.Text, i, 1))
             col = ColorTranslator.ToHtml(rtc.SelectionColor)
-            pre = rtc.SelectionColor
             isbold = rtc.SelectionFont.Bold
             isitalic = rtc.SelectionFont.Italic
             isunderline = rtc.SelectionFont.Underline
             isstrikeout = rtc.SelectionFont.Strikeout
-            bullet = rtc.SelectionBullet
             style = rtc.SelectionFont.FontFamily.Name
             size = rtc.SelectionFont.Size
         Next i
@@ -182,10 +178,10 @@ Partial Public Class WordProc
             st = rtb.SelectionStart
             rtb.Paste(myformat)
             en = rtb.SelectionStart
-            rtb.SelectionStart = CInt(st)
-            rtb.SelectionLength = CInt(en - st)
+            rtb.SelectionStart = st
+            rtb.SelectionLength = en - st
             giveformat()
-            rtb.SelectionStart = CInt(en)
+            rtb.SelectionStart = en
             rtb.SelectionLength = 0
         ElseIf Me.ActiveControl.Name = "txtfind" Then
             txtfind.Paste(My.Computer.Clipboard.GetText)
@@ -215,7 +211,7 @@ Partial Public Class WordProc
             Dim ratio As Double = image2.Image.Height / image2.Image.Width
             Dim newWidth As Double = incri * 96.0R '96 dpi
             Dim newheight As Double = incri * 96.0R * ratio '96 dpi
-            image2.Image = ResizeBitmap(CType(image2.Image, Bitmap), CInt(newWidth), CInt(newheight))
+            image2.Image = ResizeBitmap(image2.Image, newWidth, newheight)
         End If
         ' Clearing first leaves only the resized picture on the clipboard for the paste below.
         My.Computer.Clipboard.Clear()
@@ -235,7 +231,7 @@ Partial Public Class WordProc
             Dim ratio As Double = image2.Image.Height / image2.Image.Width
             Dim newheight As Double = incre * 96.0R '96 dpi
             Dim newwidth As Double = newheight / ratio
-            image2.Image = ResizeBitmap(CType(image2.Image, Bitmap), CInt(newwidth), CInt(newheight))
+            image2.Image = ResizeBitmap(image2.Image, newwidth, newheight)
         End If
         My.Computer.Clipboard.Clear()
         My.Computer.Clipboard.SetImage(image2.Image)
@@ -256,7 +252,6 @@ Partial Public Class WordProc
         If n = 2 Then imagelength() Else imagewidth()
     End Sub
     Public Sub imageload()
-        Dim ext As String
         Try
             Dim dlg = New OpenFileDialog
             dlg.Filter = "all files|*.*"
@@ -264,7 +259,6 @@ Partial Public Class WordProc
             If dlg.ShowDialog = DialogResult.OK Then
                 ' The open dialog accepts any file. A file that is not an image fails in
                 ' image1.Load and is reported by the Catch.
-                ext = IO.Path.GetExtension(dlg.FileName)
                 image1.Load(dlg.FileName)
                 My.Computer.Clipboard.Clear()
                 ' checkwidth reads the image back from the clipboard, so it must be set here
@@ -289,7 +283,7 @@ Partial Public Class WordProc
         Dim scaleWidth = width / bitmapToResize.Width
         Dim scaleHeight = height / bitmapToResize.Height
 
-        graph.ScaleTransform(CSng(scaleWidth), CSng(scaleHeight))
+        graph.ScaleTransform(scaleWidth, scaleHeight)
         graph.DrawImage(bitmapToResize, 0, 0, bitmapToResize.Width, bitmapToResize.Height)
         graph.Dispose()
         Return bmp
@@ -331,10 +325,10 @@ Partial Public Class WordProc
     ''' Restores the bounds saved by starthelp and shrinks image1 back to a small hidden box.
     ''' </summary>
     Public Sub endhelp()
-        Me.Top = CInt(scloc(1))
-        Me.Left = CInt(scloc(2))
-        Me.Height = CInt(scloc(3))
-        Me.Width = CInt(scloc(4))
+        Me.Top = scloc(1)
+        Me.Left = scloc(2)
+        Me.Height = scloc(3)
+        Me.Width = scloc(4)
         image1.Top = 0
         image1.Left = 0
         image1.Width = 100
@@ -488,7 +482,6 @@ Partial Public Class WordProc
         rtb.SelectionColor = Color.DeepSkyBlue
     End Sub
     Public Sub askornot(ByVal n)
-        askchange = 0
         askchange = 1
         progresstxton()
     End Sub
@@ -525,7 +518,7 @@ Partial Public Class WordProc
         If askchange = 2 Then askchange = 0 : GoTo 2
         ' Yes keeps the askchange value set by askornot, so each case is asked. No clears it to
         ' run without asking. Cancel skips checkspell and only hides the progress box.
-        mymsg = CInt(MsgBox("Ask on Each case = yes, Just run = No", MsgBoxStyle.YesNoCancel, "Run Careful or Fast"))
+        mymsg = MsgBox("Ask on Each case = yes, Just run = No", MsgBoxStyle.YesNoCancel, "Run Careful or Fast")
         If mymsg = vbNo Then askchange = 0
         If mymsg = vbCancel Then askchange = 0 : GoTo 2
         checkspell(0)
@@ -537,7 +530,7 @@ Partial Public Class WordProc
         loadengbrit()
         askornot(1)
         If askchange = 2 Then askchange = 0 : GoTo 2
-        mymsg = CInt(MsgBox("Ask on Each case = yes, Just run = No", MsgBoxStyle.YesNoCancel, "Run Careful or Fast"))
+        mymsg = MsgBox("Ask on Each case = yes, Just run = No", MsgBoxStyle.YesNoCancel, "Run Careful or Fast")
         If mymsg = vbNo Then askchange = 0
         If mymsg = vbCancel Then askchange = 0 : GoTo 2
         checkspell(0)
@@ -590,7 +583,7 @@ Partial Public Class WordProc
     Public Sub progresstxton()
         txtprogress.Top = 51
         ' Centres the box horizontally. An 800-pixel form with a 200-pixel box gives Left 300.
-        txtprogress.Left = CInt((Me.Width - txtprogress.Width) / 2)
+        txtprogress.Left = (Me.Width - txtprogress.Width) / 2
         txtprogress.Visible = True
     End Sub
     Private Sub ConvertSpell_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ConvertSpell.Click
@@ -623,10 +616,10 @@ Partial Public Class WordProc
         myformat = DataFormats.GetFormat(DataFormats.Text)
         rtb.Paste(myformat)
         en = rtb.SelectionStart
-        rtb.SelectionStart = CInt(st)
-        rtb.SelectionLength = CInt(en - st)
+        rtb.SelectionStart = st
+        rtb.SelectionLength = en - st
         giveformat()
-        rtb.SelectionStart = CInt(en)
+        rtb.SelectionStart = en
         rtb.SelectionLength = 0
     End Sub
 End Class

@@ -438,8 +438,6 @@ Partial Public Class WordProc
 
     Sub saveme()
         ' saves data of richtextbox to file
-        Dim ext As String
-        Dim lengthdata As Long
         Try
             Dim saveFileDialog1 As New SaveFileDialog
             If rpfile <> "" Then
@@ -451,10 +449,8 @@ Partial Public Class WordProc
             saveFileDialog1.Filter = "rtf Files|*.rtf|txt files|*.txt"
             saveFileDialog1.Title = "Save an rtf or text File"
             If saveFileDialog1.ShowDialog() = DialogResult.OK Then
-                ext = saveFileDialog1.FileName.Substring(saveFileDialog1.FileName.LastIndexOf("."))
                 rpfile = saveFileDialog1.FileName
                 Me.Text = "cysarex RTF Composer  Loaded file = " + rpfile
-                lengthdata = Len(rpfile)
                 ' Any path containing ".rtf", in any case, is saved as RTF. Everything else is
                 ' saved as plain text, which drops all formatting.
                 If InStr(1, rpfile, ".rtf", CompareMethod.Text) > 0 Then
@@ -654,9 +650,7 @@ Partial Public Class WordProc
         ' handles '2 clipboard button
         ' Captures the rtf of the richtextbox and puts the string into a stack, added
         '   to previous information
-        Dim s As String
-        s = rtb.Rtf
-        add2stack(s)
+        add2stack(rtb.Rtf)
     End Sub
 
     ''' <summary>

@@ -15,7 +15,7 @@ Partial Public Class WordProc
         Dim ligand As String
         Dim llen As Long 'length before period
         Dim cback As Color 'background
-        Dim replacestuff, mainstuff As String
+        Dim replacestuff As String
         Dim llen2 As Integer
         Dim textlen As Long
         Dim turnon As Byte
@@ -94,9 +94,7 @@ Dim123:
                 End If
             End If
             rtb.SelectionBackColor = cback 'restore back color
-            mainstuff = rtb.SelectedText
             llen2 = Len(replacestuff)
-            k = xpoint - llen - 1
             ' Step past the delimiter and shift by the length change, since rtb now holds the new
             ' word while smain still holds the old one.
             xpoint = xpoint + llen2 - llen + 1
@@ -290,9 +288,7 @@ ldbye:
     End Sub
     Sub makereadable2()
         rtb.SelectionStart = 0
-        Dim ll As Long
-        ll = Len(rtb.Text)
-        rtb.SelectionLength = ll
+        rtb.SelectionLength = Len(rtb.Text)
         rtb.SelectionFont = New Font("Times New Roman", 16, FontStyle.Regular)
         rtb.SelectionLength = 0
         rtb.SelectionStart = 0

@@ -37,9 +37,7 @@ Partial Public Class WordProc
             xpoint = xpoint + pointer - i
             rtb.SelectionStart = xpoint
             rtb.SelectionLength = slen1
-            Dim smain2 As String
-            smain2 = rtb.SelectedText
-            findformat(smain2)
+            findformat(rtb.SelectedText)
 
 
             If findcase > 0 Then
@@ -272,9 +270,8 @@ Partial Public Class WordProc
         makenew()
         rtb.SelectionFont = New Font("Times New Roman", 17, FontStyle.Regular)
         rtb.Text = s1
-        Dim slen As Long = Len(s1)
         rtb.SelectionStart = 0
-        rtb.SelectionLength = slen
+        rtb.SelectionLength = Len(s1)
 
         rtb.SelectionFont = New Font("Times New Roman", 17, FontStyle.Regular)
         rtb.SelectionLength = 0
@@ -346,12 +343,10 @@ Partial Public Class WordProc
 
     Public Sub insertdate(ByVal s1)
 
-        Dim mydate As String
-        mydate = String.Format(s1, System.DateTime.Now)
         ' Setting the length to 0 first makes the date insert at the caret instead of overwriting
         ' a selection.
         rtb.SelectionLength = 0
-        rtb.SelectedText = mydate
+        rtb.SelectedText = String.Format(s1, System.DateTime.Now)
 
     End Sub
 

@@ -56,14 +56,14 @@ Partial Public Class WordProc
                         xpoint2 = x
                         ' When killgotone returns 1 this "." is skipped and state goes back to 0,
                         ' so nothing is added after it; killsemigotone does the same for ":".
-                        If (CByte(killgotone()) = 1) Then
+                        If (killgotone() = 1) Then
                             state = 0
                             GoTo skiphere
                         End If
                     End If
                     If y1 = ":" Then
                         xpoint2 = x
-                        If (CByte(killsemigotone()) = 1) Then
+                        If (killsemigotone() = 1) Then
                             state = 0
                             GoTo skiphere
                         End If
@@ -400,7 +400,6 @@ skiphere:
             Exit Sub
         End If
         Dim lentext As Long
-        Dim s1 As String
         lentext = Len(rtb.Text)
         wfound = rtb.SelectionStart
         ' A caret at or past the end starts the search from the first character.
@@ -412,8 +411,7 @@ skiphere:
             ' InStr counts from 1, so the hit is set back by one for the 0-based SelectionStart.
             rtb.SelectionStart = wfound - 1
             rtb.SelectionLength = length
-            s1 = rtb.SelectedText
-            findformat(s1)
+            findformat(rtb.SelectedText)
             ' The button now reads "NEXT", so the next click goes on from this hit through
             ' findnext.
             cmdfind.Text = "NEXT"
@@ -429,12 +427,11 @@ endfind:
     End Sub
     Sub findnext()
         Dim i As Byte
-        Dim length, wfound, length1, lentext As Long
+        Dim length, wfound, lentext As Long
         wfind = txtfind.Text
         wfind = findcontrolchar(wfind)
         wreplace = txtreplace.Text
         length = Len(wfind)
-        length1 = Len(wreplace)
         lentext = rtb.Text.Length
         ' Starting one past the last hit keeps the same match from being found again.
         wfound = xpoint + 1
@@ -478,13 +475,11 @@ endfindnext:
     End Sub
 
     Private Sub cmdreplace_Click(sender As Object, e As EventArgs) Handles cmdreplace.Click
-        Dim wfound, length, length1 As Long
+        Dim length1 As Long
         wfind = txtfind.Text
         wfind = findcontrolchar(wfind)
         wreplace = txtreplace.Text
         wreplace = findcontrolchar(wreplace)
-        wfound = xpoint
-        length = Len(wfind)
         length1 = Len(wreplace)
         If findcase > 0 Then
             If findcase = 1 Then
@@ -506,7 +501,6 @@ endfindnext:
     Sub findreplace(ByVal s1, ByVal s2)
         Dim lenrtext, wfound, i As Long
         Dim lens1, lens2 As Long
-        Dim s As String
 
         ' The search runs over the snapshot in smain, not rtb.Text, so callers must set smain to
         ' the current text first. Matching ignores case.
@@ -526,8 +520,7 @@ endfindnext:
             xpoint = xpoint + wfound - i
             rtb.SelectionStart = xpoint
             rtb.SelectionLength = lens1
-            s = rtb.SelectedText
-            findformat(s)
+            findformat(rtb.SelectedText)
             If findcase > 0 Then
                 If findcase = 1 Then
                     s2 = smallletters(s2)
@@ -551,7 +544,6 @@ endfindnext:
 
     Private Sub cmdreplaceall_Click(sender As Object, e As EventArgs) Handles cmdreplaceall.Click
         smain = rtb.Text
-        Dim wfound As Long
         Dim s1, s2 As String
         s1 = txtfind.Text
         s1 = findcontrolchar(s1)
@@ -561,7 +553,6 @@ endfindnext:
             MsgBox("Sorry, we did not see a 'find' item entered.  We will abort", MsgBoxStyle.Critical, "Find Routine Problem")
             Exit Sub
         End If
-        wfound = InStr(1, s2, s1, CompareMethod.Binary)
         findreplace(s1, s2)
         cmdfind.Text = "FIND"
     End Sub

@@ -82,7 +82,6 @@ zzz:
             Dim xtemp As Long
             Dim mychar2 As String = ChrW(10)
             Do
-                xtemp = xpoint2
                 xtemp = InStr(xpoint2, smain, mychar2, CompareMethod.Text)
                 If xtemp = 0 Then
                     'EXTRA BUFFER FOR END IS 2 RATHER THAN 1
@@ -108,7 +107,6 @@ zzz:
             ' Highlights the line in the box, starting at the box pointer xpoint.
             rtb.SelectionStart = xpoint - 1
             rtb.SelectionLength = xtemp - xpoint2
-            Dim xstemp As String = rtb.SelectedText
             lmain2 = Len(smain2)
 
         Catch ex As Exception
@@ -535,7 +533,7 @@ again:
             If xasc2 > 96 And xasc2 < 123 Then
                 ' A lowercase letter followed by a speech verb is left alone, and no question is
                 ' asked.
-                If CByte(nextword()) <= 0 Then
+                If nextword() <= 0 Then
                     ' Codes 97 to 122 are a to z, and subtracting 32 gives the capital. For
                     ' example, 98 "b" becomes 66 "B".
                     xasc2 = xasc2 - 32

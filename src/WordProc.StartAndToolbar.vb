@@ -188,7 +188,6 @@ Afound:
         Try
 
             Dim dlg As New OpenFileDialog
-            Dim h As Long
             Dim oldfile As String = rpfile
             dlg.Filter = "rtf Files|*.rtf|txt files|*.txt|all files|*.*"
             dlg.Title = "Select an rtf or text File"
@@ -202,7 +201,6 @@ Afound:
                 getext(fname)
                 If fext = "" Then
                     makenew()
-                    h = Len(rpfile)
                     If InStr(1, rpfile, ".rtf", CompareMethod.Text) > 0 Then
                         rtb.LoadFile(dlg.FileName)
 
@@ -275,10 +273,8 @@ SkipIt:
     End Sub
 
     Public Sub readclipboardtext()
-        Dim clipboardtext As String
-        clipboardtext = My.Computer.Clipboard.GetText()
         ' Replaces the current selection, or inserts at the caret when nothing is selected.
-        rtb.SelectedText = clipboardtext
+        rtb.SelectedText = My.Computer.Clipboard.GetText()
     End Sub
 
     Private Sub UndoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles UndoToolStripMenuItem.Click
