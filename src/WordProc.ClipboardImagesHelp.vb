@@ -348,10 +348,10 @@ Partial Public Class WordProc
         photokey(Asc(e.KeyChar))
     End Sub
     Public Sub photokey(ByVal keyascii)
-        ' The form sits at Top 0 only while help is full screen, so Escape (27) closes help only
+        ' The form sits at Top 0 only while help is full screen, so Escape closes help only
         ' in that state.
         If Me.Top = 0 Then
-            If keyascii = 27 Then image1.Visible = False : endhelp()
+            If keyascii = Keys.Escape Then image1.Visible = False : endhelp()
         End If
     End Sub
     Private Sub image1_Click(ByVal sender As Object, ByVal e As EventArgs) Handles image1.Click

@@ -530,19 +530,19 @@ Partial Public Class WordProc
             ' nstyle is a bit set: 1 bold, 2 italic, 4 underline, 8 strikeout. Bold plus underline
             ' gives 5. giveformat reads it with the same values.
             If rtb.SelectionFont.Bold Then
-                nstyle = 1
+                nstyle = FontStyle.Bold
                 Bold.BackColor = Color.LightBlue
             End If
             If rtb.SelectionFont.Italic Then
-                nstyle += 2
+                nstyle += FontStyle.Italic
                 Italics.BackColor = Color.LightBlue
             End If
             If rtb.SelectionFont.Underline Then
-                nstyle += 4
+                nstyle += FontStyle.Underline
                 Underline.BackColor = Color.LightBlue
             End If
             If rtb.SelectionFont.Strikeout Then
-                nstyle += 8
+                nstyle += FontStyle.Strikeout
                 Strikeout.BackColor = Color.LightBlue
             End If
             statfont = rtb.SelectionFont.Name

@@ -83,12 +83,12 @@ Dim123:
             If askchange Then
                 k = MsgBox("Change to:  " & replacestuff, MsgBoxStyle.YesNoCancel, "Custom Spelling Check")
                 rtb.SelectionBackColor = cback 'restore back color
-                ' MsgBox returns 2 for Cancel, 6 for Yes and 7 for No. No skips the word at Dbye,
-                ' and Cancel ends the whole check with askchange still nonzero.
-                If k = 2 Then 'cancel
+                ' No skips the word at Dbye, and Cancel ends the whole check with askchange still
+                ' nonzero.
+                If k = vbCancel Then
                     askchange = 2
                     GoTo Dbye123456
-                ElseIf k = 6 Then
+                ElseIf k = vbYes Then
                 Else
                     GoTo Dbye
                 End If
@@ -386,8 +386,7 @@ dbyenow:
         If startme = 1 Then fontselection()
     End Sub
     ''' <summary>
-    ''' MsgBox 6 is Yes (whole document) and 7 is No (set the font at the caret). Cancel changes
-    ''' nothing.
+    ''' Yes changes the whole document and No sets the font at the caret. Cancel changes nothing.
     ''' </summary>
     Sub fontselection()
         Dim m As Integer
@@ -395,9 +394,9 @@ dbyenow:
             m = MsgBox("FONT TYPE" & vbLf & vbLf & "YES: Change Whole Document Font Type?" & vbLf & _
                        "NO: Just Set the New Font Type at this Point" & vbLf & _
                        "CANCEL:  Do Nothing, but Leave This Routine", MsgBoxStyle.YesNoCancel, "Font Size Area to Change")
-            If m = 6 Then
+            If m = vbYes Then
                 If startme = 1 Then fontonly()
-            ElseIf m = 7 Then
+            ElseIf m = vbNo Then
                 getformat()
                 statfont = cbofont.Text
                 giveformat()
@@ -574,9 +573,9 @@ dbyenow:
             m = MsgBox("FONT SIZE" & vbLf & vbLf & "YES: Change Whole Document Font Size?" & vbLf & _
                        "NO: Just Set the New Font Size at this Point" & vbLf & _
                        "CANCEL:  Do Nothing, but Leave This Routine", MsgBoxStyle.YesNoCancel, "Font Size Area to Change")
-            If m = 6 Then
+            If m = vbYes Then
                 If startme = 1 Then sizeonly2(cbosize.Text)
-            ElseIf m = 7 Then
+            ElseIf m = vbNo Then
                 getformat()
                 statsize = Int(Val(cbosize.Text))
                 giveformat()
@@ -615,18 +614,18 @@ dbyenow:
     Function findstyle()
         Dim nstyle As Integer
         nstyle = 0
-        If (Bold.BackColor = Color.LightBlue) Then nstyle = nstyle + 1
-        If (Italics.BackColor = Color.LightBlue) Then nstyle = nstyle + 2
-        If (Underline.BackColor = Color.LightBlue) Then nstyle = nstyle + 4
-        If (Strikeout.BackColor = Color.LightBlue) Then nstyle = nstyle + 8
+        If (Bold.BackColor = Color.LightBlue) Then nstyle = nstyle + FontStyle.Bold
+        If (Italics.BackColor = Color.LightBlue) Then nstyle = nstyle + FontStyle.Italic
+        If (Underline.BackColor = Color.LightBlue) Then nstyle = nstyle + FontStyle.Underline
+        If (Strikeout.BackColor = Color.LightBlue) Then nstyle = nstyle + FontStyle.Strikeout
         Return nstyle
     End Function
     Sub getbold()
         nstyle = 0
-        If rtb.SelectionFont.Bold = True Then nstyle = 1
-        If rtb.SelectionFont.Italic = True Then nstyle = nstyle + 2
-        If rtb.SelectionFont.Underline = True Then nstyle = nstyle + 4
-        If rtb.SelectionFont.Strikeout = True Then nstyle = nstyle + 8
+        If rtb.SelectionFont.Bold = True Then nstyle = FontStyle.Bold
+        If rtb.SelectionFont.Italic = True Then nstyle = nstyle + FontStyle.Italic
+        If rtb.SelectionFont.Underline = True Then nstyle = nstyle + FontStyle.Underline
+        If rtb.SelectionFont.Strikeout = True Then nstyle = nstyle + FontStyle.Strikeout
         Exit Sub
     End Sub
     Sub boldstylecode()
@@ -663,19 +662,19 @@ dbyenow:
         ' Bold and leaves Italics off.
         If afont > 7 Then
             Strikeout.BackColor = Color.LightBlue
-            afont = afont - 8
+            afont = afont - FontStyle.Strikeout
         Else
             Strikeout.BackColor = brushlight.BackColor
         End If
         If afont > 3 Then
             Underline.BackColor = Color.LightBlue
-            afont = afont - 4
+            afont = afont - FontStyle.Underline
         Else
             Underline.BackColor = brushlight.BackColor
         End If
         If afont > 1 Then
             Italics.BackColor = Color.LightBlue
-            afont = afont - 2
+            afont = afont - FontStyle.Italic
         Else
             Italics.BackColor = brushlight.BackColor
         End If
@@ -794,9 +793,9 @@ dbyenow:
                        "YES - Go Slow, I have variable formatting" & vbLf & _
                        "NO- Just do all, my font type, size and bold etc are the same" & vbLf & _
                      "CANCEL - Do Nothing.  Abort this Routine.", MsgBoxStyle.YesNoCancel, "Spell Check f7")
-            If m = 2 Then
+            If m = vbCancel Then
                 GoTo spelldone
-            ElseIf m = 6 Then
+            ElseIf m = vbYes Then
                 ' The bounds are saved here because showme restores them after spellall.
                 sctop = Me.Top
                 scleft = Me.Left

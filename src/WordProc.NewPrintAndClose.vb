@@ -357,9 +357,9 @@ Partial Public Class WordProc
 
     Private Sub txtfind_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtfind.KeyPress
 
-        ' 27 is Escape, which clears the box.
+        ' Escape clears the box.
         Select Case Asc(e.KeyChar)
-            Case 27
+            Case Keys.Escape
                 txtfind.Text = ""
         End Select
 
@@ -375,7 +375,7 @@ Partial Public Class WordProc
     Private Sub txtreplace_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtreplace.KeyPress
 
         Select Case Asc(e.KeyChar)
-            Case 27
+            Case Keys.Escape
                 txtreplace.Text = ""
         End Select
 

@@ -47,7 +47,7 @@ Partial Public Class WordProc
                 If x > len2 Then Exit For
                 y1 = Mid(smain, x, 1)
                 ' A null character ends the scan.
-                If y1 = Chr(0) Then Exit For
+                If y1 = vbNullChar Then Exit For
                 '4.	Kill spaces after "!", "?", "."...
                 'if letter, number or simple punctuation...
                 If y1 = "." Or y1 = "!" Or y1 = "?" Or y1 = ":" Then
@@ -131,7 +131,7 @@ maffect:
                         y3 = ""
                         GoTo skiphere
                     End If
-                ElseIf y1 = Chr(13) Or y1 = Chr(10) Or y1 = Chr(9) Then
+                ElseIf y1 = vbCr Or y1 = vbLf Or y1 = vbTab Then
                     state = 0  'no spaces after line return
                     If y3 = "" Then
                         GoTo skiphere
@@ -272,11 +272,10 @@ skiphere:
     Private Sub numberofcharacters_Click(sender As Object, e As EventArgs) Handles numberofcharacters.Click
         Dim s As String
         Dim lens, i, nwords, ncarriers, ln As Long
-        Dim scar, s1 As String
+        Dim s1 As String
         Dim as1 As Integer
         Dim capper As Byte
         Dim ssingle, swords, scw, sn As String
-        scar = Chr(10)
         If (rtb.SelectionLength > 0) Then
             xpoint0 = rtb.SelectionStart
             lens = Len(rtb.SelectedText)
@@ -304,7 +303,7 @@ skiphere:
                 End If
                 If s1 = " " Then
                     ncarriers = ncarriers + 1
-                ElseIf s1 = scar Then
+                ElseIf s1 = vbLf Then
                     ln = ln + 1
                 End If
             End If
@@ -320,9 +319,9 @@ skiphere:
         numbercommas(swords)
         sn = Str(nwords)
         numbercommas(sn)
-        s = "Number of Lines, (carriage returns + 1) = " + Str(ln + 1) + Chr(10) + "Number of Characters including spaces + carriage returns = " + scw + Chr(10) + "Number of Characters including spaces, no carriage returns = " + ssingle + Chr(10) + "Number of Characters not including spaces or carriage returns = " + swords + Chr(10) + Chr(10) + "Number of words = " + sn
+        s = "Number of Lines, (carriage returns + 1) = " + Str(ln + 1) + vbLf + "Number of Characters including spaces + carriage returns = " + scw + vbLf + "Number of Characters including spaces, no carriage returns = " + ssingle + vbLf + "Number of Characters not including spaces or carriage returns = " + swords + vbLf + vbLf + "Number of words = " + sn
         If (rtb.SelectionLength = 0) Then
-            s = s + Chr(10) + Chr(10) + "Note that you can only do highlighted text if you wish for this"
+            s = s + vbLf + vbLf + "Note that you can only do highlighted text if you wish for this"
         End If
         MsgBox(s, MsgBoxStyle.Information, "Number of Characters, Number of Words")
     End Sub
@@ -597,7 +596,7 @@ byefor:
         cmdfind.Text = "FIND"
         cmdOptions.Text = "NORMAL"
         cmdOptions.BackColor = Color.GreenYellow
-        x = MsgBox("Match Case?  Note:  'No' is normal" + Chr(10) + Chr(10) + "YES = Match Case of replace text to same case as search text found" + Chr(10) + "NO = (normal) find case does not matter, replace case is as entered" + Chr(10) + "CANCEL = Just leave this routine: 'Find and Replace' and Return" + Chr(10) + Chr(10) + "Special Character Usage:" + Chr(10) + "^p  for carriage returns" + Chr(10) + "^t   for tabs", MsgBoxStyle.YesNoCancel, "Find and Replace Options")
+        x = MsgBox("Match Case?  Note:  'No' is normal" + vbLf + vbLf + "YES = Match Case of replace text to same case as search text found" + vbLf + "NO = (normal) find case does not matter, replace case is as entered" + vbLf + "CANCEL = Just leave this routine: 'Find and Replace' and Return" + vbLf + vbLf + "Special Character Usage:" + vbLf + "^p  for carriage returns" + vbLf + "^t   for tabs", MsgBoxStyle.YesNoCancel, "Find and Replace Options")
         If x = vbCancel Then
             cmdfind.Text = "FIND"
             cmdOptions.Text = "NORMAL"
@@ -617,14 +616,12 @@ byefor:
         findcase = 0
     End Sub
     ''' <summary>
-    ''' Turns "^p" into Chr(10) and "^t" into Chr(9), two characters into one, so "a^pb" becomes
+    ''' Turns "^p" into vbLf and "^t" into vbTab, two characters into one, so "a^pb" becomes
     ''' "a", a line feed and "b". Strings under two characters come back unchanged.
     ''' </summary>
     Function findcontrolchar(ByVal s)
         Dim len1, i As Long
-        Dim s1, s2, s3, s7 As String
-        s2 = Chr(10)
-        s3 = Chr(9)
+        Dim s1, s7 As String
         s1 = s
         len1 = Len(s1)
         If len1 < 2 Then Return s1
@@ -635,7 +632,7 @@ byefor:
             If s7 = "^p" Then
                 ' The "^" is overwritten in place and the letter after it is cut out, so len1
                 ' drops by one and the scan resumes after the new character.
-                Mid(s1, i, 1) = s2
+                Mid(s1, i, 1) = vbLf
                 If len1 > i + 1 Then
                     s1 = Mid(s1, 1, i) + Mid(s1, i + 2, (len1 - i + 1))
                 Else
@@ -643,7 +640,7 @@ byefor:
                 End If
                 len1 = len1 - 1
             ElseIf s7 = "^t" Then
-                Mid(s1, i, 1) = s3
+                Mid(s1, i, 1) = vbTab
                 If len1 > i + 1 Then
                     s1 = Mid(s1, 1, i) + Mid(s1, i + 2, (len1 - i + 1))
                 Else

@@ -23,7 +23,7 @@ Partial Public Class WordProc
         End If
         objDoc.Activate()
         objDoc.CheckSpelling()
-        Dim mychar() As Char = New Char() {ChrW(13), ChrW(10)}
+        Dim mychar() As Char = New Char() {ControlChars.Cr, ControlChars.Lf}
         If selectiononly = 1 Then
             ' Trim removes the paragraph mark Word adds at the end. Carriage returns and line
             ' feeds at either end of the original text are removed as well.
@@ -68,7 +68,7 @@ Partial Public Class WordProc
             wordRange.Text = smain2
             objDoc.Activate()
             objDoc.CheckSpelling()
-            Dim mychar() As Char = New Char() {ChrW(13), ChrW(10)}
+            Dim mychar() As Char = New Char() {ControlChars.Cr, ControlChars.Lf}
             smain3 = objDoc.Range.Text.Trim(mychar)
             spellsave()
         Loop
@@ -80,9 +80,8 @@ zzz:
     Sub spellget()
         Try
             Dim xtemp As Long
-            Dim mychar2 As String = ChrW(10)
             Do
-                xtemp = InStr(xpoint2, smain, mychar2, CompareMethod.Text)
+                xtemp = InStr(xpoint2, smain, vbLf, CompareMethod.Text)
                 If xtemp = 0 Then
                     'EXTRA BUFFER FOR END IS 2 RATHER THAN 1
                     If (xpoint2 + 1) < lmain Then
@@ -541,11 +540,10 @@ again:
                     Dim cback As Color = rtb.SelectionBackColor
                     rtb.SelectionBackColor = Color.Yellow
                     xasc2 = MsgBox("Capitalize this letter to:  " + xtemp0 + "  ?", MsgBoxStyle.YesNoCancel, "Capitalize me?")
-                    ' 6 is Yes and 2 is Cancel. Cancel sets askchange to 2, and No changes
-                    ' nothing.
-                    If xasc2 = 6 Then
+                    ' Cancel sets askchange to 2, and No changes nothing.
+                    If xasc2 = vbYes Then
                         rtb.SelectedText = xtemp0
-                    ElseIf xasc2 = 2 Then
+                    ElseIf xasc2 = vbCancel Then
                         askchange = 2
                     End If
                     ' The earlier background colour is restored whatever the answer.

@@ -386,17 +386,16 @@ SkipIt:
     End Sub
 
     Private Sub rtb_KeyPress(sender As Object, e As KeyPressEventArgs) Handles rtb.KeyPress
-        Dim tt As String = Chr(&H9)
-        ' Only Enter (13) adds anything. SendKeys queues its keys, so they arrive after the Enter
+        ' Only Enter adds anything. SendKeys queues its keys, so they arrive after the Enter
         ' itself and land at the start of the new line.
-        If Asc(e.KeyChar) = 13 Then
+        If Asc(e.KeyChar) = Keys.Enter Then
             ' Checked in this order: asterisk bullet, five spaces, tab, line number, RTF bullet.
             If Bullet.BackColor = Color.LightBlue Then
                 System.Windows.Forms.SendKeys.Send(" +8 ")
             ElseIf cmdpar.BackColor = Color.LightBlue Then
                 System.Windows.Forms.SendKeys.Send("     ")
             ElseIf cmdptab.BackColor = Color.LightBlue Then
-                System.Windows.Forms.SendKeys.Send(tt)
+                System.Windows.Forms.SendKeys.Send(vbTab)
             ElseIf LineNumber.BackColor = Color.LightBlue Then
                 ' Str gives positive numbers a leading space, so linenum 3 sends "  3. " and the
                 ' next Enter sends "  4. ".
