@@ -620,7 +620,7 @@ dbyenow:
         If (Strikeout.BackColor = Color.LightBlue) Then nstyle = nstyle + FontStyle.Strikeout
         Return nstyle
     End Function
-    Sub getbold()
+    Sub getstyle()
         nstyle = 0
         If rtb.SelectionFont.Bold = True Then nstyle = FontStyle.Bold
         If rtb.SelectionFont.Italic = True Then nstyle = nstyle + FontStyle.Italic
@@ -653,7 +653,7 @@ dbyenow:
         For k = oldlen To slen - 1
             If errm <> "" Then Exit For
             rtb.SelectionStart = k
-            getbold()
+            getstyle()
             If nstyle <> afont Then
                 changefont(3, afont)
             End If
