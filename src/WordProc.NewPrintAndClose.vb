@@ -124,32 +124,32 @@ Partial Public Class WordProc
 
         'This Sub creates a New Document
 
-        rtb.rtf = ""
+        rtb.Rtf = ""
         ' Clears the three stacks so nothing from the old document carries over.
         stack1 = "" : stack2 = "" : stack3 = ""
 
         clearboldetc()
 
         ' Resets every toggle button to the neutral brushlight colour.
-        Bulletrtf.backcolor = brushlight.backcolor
-        LineNumber.backcolor = brushlight.backcolor
-        Bullet.backcolor = brushlight.backcolor
-        cmdpar.backcolor = brushlight.backcolor
-        cmdptab.backcolor = brushlight.backcolor
-        cmdleft.BackColor = brushlight.backcolor
-        cmdright.BackColor = brushlight.backcolor
-        cmdcenter.BackColor = brushlight.backcolor
-        FormatBrush.BackColor = brushlight.backcolor
+        Bulletrtf.BackColor = brushlight.BackColor
+        LineNumber.BackColor = brushlight.BackColor
+        Bullet.BackColor = brushlight.BackColor
+        cmdpar.BackColor = brushlight.BackColor
+        cmdptab.BackColor = brushlight.BackColor
+        cmdleft.BackColor = brushlight.BackColor
+        cmdright.BackColor = brushlight.BackColor
+        cmdcenter.BackColor = brushlight.BackColor
+        FormatBrush.BackColor = brushlight.BackColor
         txtfind.Text = ""
         txtreplace.Text = ""
         txtcolor.Text = ""
         findhide()
-        rtb.selectall()
+        rtb.SelectAll()
         ' startme=0 keeps the font and size boxes from asking their questions while they are set.
         Dim oldstart As Integer = startme
         startme = 0
         cbofont.Text = "Times New Roman"
-        rtb.selectall()
+        rtb.SelectAll()
         cbosize.Text = "17"
         startme = oldstart
         rtb.SelectionFont = New Font("Times New Roman", 17, FontStyle.Regular)
@@ -168,8 +168,8 @@ Partial Public Class WordProc
     ''' printout.
     ''' </summary>
     Public Sub printfnt()
-        rtb.selectionstart = 0
-        rtb.selectionlength = 1
+        rtb.SelectionStart = 0
+        rtb.SelectionLength = 1
         getformat()
         giveformat()
         PrintFont = rtb.SelectionFont
