@@ -469,7 +469,7 @@ Partial Public Class WordProc
     Private Sub darkseagreen_Click(ByVal sender As Object, ByVal e As EventArgs) Handles darkseagreen.Click
         rtb.SelectionColor = Color.DarkSeaGreen
     End Sub
-    Private Sub mnudarkvilet_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnudarkvilet.Click
+    Private Sub mnudarkvilet_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnudarkviolet.Click
         rtb.SelectionColor = Color.DarkViolet
     End Sub
     Private Sub mnudeeppink_Click(ByVal sender As Object, ByVal e As EventArgs) Handles mnudeeppink.Click

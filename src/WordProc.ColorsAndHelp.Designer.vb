@@ -32,7 +32,7 @@ Partial Class WordProc
     Friend WithEvents darkseagreen As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripMenuItem3 As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents ToolStripSeparator14 As System.Windows.Forms.ToolStripSeparator
-    Friend WithEvents mnudarkvilet As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnudarkviolet As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnudeeppink As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnudarkturquoise As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents mnudeepskyblue As System.Windows.Forms.ToolStripMenuItem

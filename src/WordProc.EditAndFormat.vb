@@ -332,9 +332,9 @@ Partial Public Class WordProc
             Exit Sub
         End If
         ' An empty selection is rejected before either routine runs. The right button uses
-        ' cutrtfsytle, the left a plain-text cut.
+        ' cutrtfstyle, the left a plain-text cut.
         If e.Button = MouseButtons.Right Then
-            cutrtfsytle()
+            cutrtfstyle()
         Else
             cutme()
         End If

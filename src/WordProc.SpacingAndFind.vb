@@ -654,9 +654,9 @@ byefor:
 
     Private Sub mnucutrtf_Click(sender As Object, e As EventArgs) Handles _
         mnucutrtf.Click
-        cutrtfsytle()
+        cutrtfstyle()
     End Sub
-    Sub cutrtfsytle()
+    Sub cutrtfstyle()
         Dim sstart, slen As Long
         sstart = rtb.SelectionStart
         slen = Len(rtb.SelectedText)

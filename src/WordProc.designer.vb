@@ -129,7 +129,7 @@ Partial Class WordProc
         Me.darkslateblue = New System.Windows.Forms.ToolStripMenuItem()
         Me.darkorchid = New System.Windows.Forms.ToolStripMenuItem()
         Me.darkseagreen = New System.Windows.Forms.ToolStripMenuItem()
-        Me.mnudarkvilet = New System.Windows.Forms.ToolStripMenuItem()
+        Me.mnudarkviolet = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnudeeppink = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnudarkturquoise = New System.Windows.Forms.ToolStripMenuItem()
         Me.mnudeepskyblue = New System.Windows.Forms.ToolStripMenuItem()
@@ -899,7 +899,7 @@ Partial Class WordProc
         '
         'mnucolor
         '
-        Me.mnucolor.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuBlack, Me.mnuRed, Me.mnuGreen, Me.mnuBlue, Me.mnuWhite, Me.mnuYellow, Me.mnuMagenta, Me.mnuAqua, Me.ToolStripSeparator13, Me.mnudarkred, Me.mnudarkgreen, Me.mnudarkblue, Me.mnubrown, Me.mnuskyblue, Me.mnugold, Me.mnupink, Me.mnugray, Me.mnudarkgray, Me.ToolStripSeparator14, Me.mnudarkorange, Me.darkslateblue, Me.darkorchid, Me.darkseagreen, Me.mnudarkvilet, Me.mnudeeppink, Me.mnudarkturquoise, Me.mnudeepskyblue})
+        Me.mnucolor.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.mnuBlack, Me.mnuRed, Me.mnuGreen, Me.mnuBlue, Me.mnuWhite, Me.mnuYellow, Me.mnuMagenta, Me.mnuAqua, Me.ToolStripSeparator13, Me.mnudarkred, Me.mnudarkgreen, Me.mnudarkblue, Me.mnubrown, Me.mnuskyblue, Me.mnugold, Me.mnupink, Me.mnugray, Me.mnudarkgray, Me.ToolStripSeparator14, Me.mnudarkorange, Me.darkslateblue, Me.darkorchid, Me.darkseagreen, Me.mnudarkviolet, Me.mnudeeppink, Me.mnudarkturquoise, Me.mnudeepskyblue})
         Me.mnucolor.Name = "mnucolor"
         Me.mnucolor.Size = New System.Drawing.Size(48, 20)
         Me.mnucolor.Text = "Color"
@@ -1040,11 +1040,11 @@ Partial Class WordProc
         Me.darkseagreen.Size = New System.Drawing.Size(154, 22)
         Me.darkseagreen.Text = "Dark Sea Green"
         '
-        'mnudarkvilet
+        'mnudarkviolet
         '
-        Me.mnudarkvilet.Name = "mnudarkvilet"
-        Me.mnudarkvilet.Size = New System.Drawing.Size(154, 22)
-        Me.mnudarkvilet.Text = "Dark Violet"
+        Me.mnudarkviolet.Name = "mnudarkviolet"
+        Me.mnudarkviolet.Size = New System.Drawing.Size(154, 22)
+        Me.mnudarkviolet.Text = "Dark Violet"
         '
         'mnudeeppink
         '
