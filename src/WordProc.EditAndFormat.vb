@@ -401,6 +401,7 @@ Partial Public Class WordProc
     End Sub
 
     Private Sub SelectAllToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SelectAllToolStripMenuItem.Click
+        rtb.SelectionStart = 0
         rtb.SelectAll()
     End Sub
 

@@ -292,7 +292,7 @@ SkipIt:
     Public Sub textonly()
         ' With no selection the whole document is copied. Collapsing afterwards leaves the caret
         ' where the selection began, at the start when everything was selected.
-        If rtb.SelectionLength = 0 Then rtb.SelectAll() 'select everything in control
+        If rtb.SelectionLength = 0 Then rtb.SelectionStart = 0 : rtb.SelectAll() 'select everything in control
         My.Computer.Clipboard.Clear()
         My.Computer.Clipboard.SetText(rtb.SelectedText)
         rtb.SelectionLength = 0
@@ -302,7 +302,7 @@ SkipIt:
         rtfclip()
     End Sub
     Public Sub rtfclip()
-        If rtb.SelectionLength = 0 Then rtb.SelectAll() 'select everything in control
+        If rtb.SelectionLength = 0 Then rtb.SelectionStart = 0 : rtb.SelectAll() 'select everything in control
         My.Computer.Clipboard.Clear()
         ' The RTF markup goes on the clipboard in the text format.
         My.Computer.Clipboard.SetText(rtb.SelectedRtf)

@@ -46,5 +46,9 @@ Public Class ClipboardTests
         Form.rtb.Text = "plain words"
         Form.textonly()
         Assert.Equal("plain words", Clipboard.GetText())
+        Form.rtb.Text = "hello there" & vbLf & "world" & vbLf
+        Form.rtb.Select(Form.rtb.TextLength, 0)
+        Form.textonly()
+        Assert.Equal(Form.rtb.Text, Clipboard.GetText())
     End Sub
 End Class
